@@ -31,8 +31,8 @@ Public Class EmballageF
 
         ' Columns 0 and 1 are filled by UserAddedRow1, not typed, so they are made as narrow as
         ' possible.
-        DataGridView1.Columns(0).Width = 0
-        DataGridView1.Columns(1).Width = 0
+        DataGridView1.Columns(0).Width = DataGridView1.Columns(0).MinimumWidth
+        DataGridView1.Columns(1).Width = DataGridView1.Columns(1).MinimumWidth
 
         DataGridView1.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         ' N3 shows three decimals, e.g. 1.5 as "1.500".

@@ -36,8 +36,8 @@ Public Class LagerLoggF
         groupStyle.Font = New Font(DataGridView1.Font, FontStyle.Bold)
         ' Columns are addressed by position, so these widths depend on the column order of SELECT
         ' * from LagerLogg. Columns 0 and 1 are kept narrow because UserAddedRow fills them.
-        DataGridView1.Columns(0).Width = 0
-        DataGridView1.Columns(1).Width = 0
+        DataGridView1.Columns(0).Width = DataGridView1.Columns(0).MinimumWidth
+        DataGridView1.Columns(1).Width = DataGridView1.Columns(1).MinimumWidth
         DataGridView1.Columns(2).Width = 90
         DataGridView1.Columns(3).Width = 120
         DataGridView1.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter

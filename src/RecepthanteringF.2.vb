@@ -140,8 +140,8 @@ Partial Public Class RecepthanteringF
         ' the current position and default widths.
         If typ = "Recept" Then
 
-            ' Recipe mode gives the Larm column width 0, while batch mode shows it at 50.
-            DataGridView1.Columns(0).Width = 0
+            ' Recipe mode gives the Larm column its minimum width, while batch mode shows it at 50.
+            DataGridView1.Columns(0).Width = DataGridView1.Columns(0).MinimumWidth
             DataGridView1.Columns(1).Width = 100
             DataGridView1.Columns(2).Width = 180
             DataGridView1.Columns(3).Width = 180
