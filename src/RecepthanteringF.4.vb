@@ -287,6 +287,12 @@ End Sub
             ' Prints one copy once the preview closes, whichever way it was closed.
             PrintDocument1.PrinterSettings.Copies = 1
             PrintDocument1.Print()
+            ' A new batch order is saved under the number it printed, and the series moves on. A
+            ' reprint from batch history saves nothing.
+            If SatsRB.Checked Then
+                savesats()
+                getnummer("Ta", "Nästa satsnr")
+            End If
 
 
         End If

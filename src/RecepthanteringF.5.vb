@@ -136,6 +136,8 @@ Partial Public Class RecepthanteringF
             Rprodnr = nullhantering(datsatsreader("Prodnr"), "S")
             pprodnr = Rprodnr
             Rprodnamn = nullhantering(datsatsreader("Prodnamn"), "S")
+            Rextratext = nullhantering(datsatsreader("Text"), "S")
+            Rfargkod = nullhantering(datsatsreader("Fargkod"), "S")
             hamptaprodukt("LikaNr")
             Rvikt = nullhantering(datsatsreader("Vikt"), "T")
             ' k starts at 1, so the grid row index is k - 1.
@@ -154,9 +156,9 @@ Partial Public Class RecepthanteringF
             k = k + 1
 
         Loop
-        ' rr is the number of rows read, so the current cell lands on the row just after the last
-        ' filled one. Example: 3 rows fill rows 0 to 2, and the cursor goes to row 3.
-        rr = k - 1
+        ' rr is the index of the last row read, as getrecept leaves it. Example: 3 rows fill rows 0
+        ' to 2, rr is 2 and the cursor goes to row 2.
+        rr = k - 2
         rmaxl.Text = rr
         DataGridView1.CurrentCell = DataGridView1.Item(1, rr)
         rrl.Text = r

@@ -106,9 +106,9 @@ Module Hjalp
     End Sub
 
     ''' <summary>A recipe line as saverecept writes it.</summary>
-    Public Sub Receptrad(ByVal receptnr As String, ByVal namn As String, ByVal ordning As Integer, ByVal prodnr As String, ByVal vikt As Double, Optional ByVal status As String = "Aktiv", Optional ByVal fargkod As String = "")
-        Sql("Recept", "INSERT INTO recept (MyTimeStamp, Receptnr, Ordning, Receptnamn, Prodnr, Vikt, Status, Fargkod) VALUES (?,?,?,?,?,?,?,?)",
-            gettimestamp(), receptnr, ordning, namn, prodnr, vikt, status, fargkod)
+    Public Sub Receptrad(ByVal receptnr As String, ByVal namn As String, ByVal ordning As Integer, ByVal prodnr As String, ByVal vikt As Double, Optional ByVal status As String = "Aktiv", Optional ByVal fargkod As String = "", Optional ByVal extratext As String = "")
+        Sql("Recept", "INSERT INTO recept (MyTimeStamp, Receptnr, Ordning, Receptnamn, Prodnr, Vikt, Status, Fargkod, Extratext) VALUES (?,?,?,?,?,?,?,?,?)",
+            gettimestamp(), receptnr, ordning, namn, prodnr, vikt, status, fargkod, extratext)
     End Sub
 
     ''' <summary>Raises a key's KeyUp on a control, as a user's key press does.</summary>
@@ -142,7 +142,6 @@ Module Hjalp
     ''' <summary>True when the page holds the text drawn in that font at that place.</summary>
     Public Function Visar(ByVal sida As Bitmap, ByVal text As String, ByVal font As Font, ByVal x As Integer, ByVal y As Integer) As Boolean
         Dim prov As New Bitmap(sida.Width, sida.Height)
-        prov.SetResolution(sida.HorizontalResolution, sida.VerticalResolution)
         Dim morka = 0
         Using g = Graphics.FromImage(prov)
             g.Clear(Color.White)
