@@ -352,8 +352,23 @@ Partial Public Class RecepthanteringF
         OmrakningFromRecept()
     End Sub
 
+    ''' <summary>
+    ''' Deletes the recipe whose code stands in Kod, with its remark, after the same question as
+    ''' RaderaSatsB_Click asks, then clears the form and reloads the list.
+    ''' </summary>
     Private Sub RaderaReceptB_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RaderaReceptB.Click
-
+        If (MessageBox.Show("Vill du verkligen radera detta recept permanent ?", "Kontrollfråga", MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK) Then
+            Dim cn As New Odbc.OdbcConnection("DSN=" & odbcsourcer & "; Database=" & receptdatabas & " ;Uid=v2000;Pwd=" & odbclosen)
+            cn.Open()
+            For Each tabell As String In {"Recept", "Anmarkning"}
+                Dim cmd As New Odbc.OdbcCommand("DELETE FROM " & tabell & " Where receptnr = ? ", cn)
+                cmd.Parameters.AddWithValue("receptnr", nullhantering(RKodTB.Text, "S"))
+                cmd.ExecuteNonQuery()
+            Next
+            cn.Close()
+            nolla()
+            hamptainnerecept()
+        End If
     End Sub
 
     Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
