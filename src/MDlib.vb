@@ -45,7 +45,7 @@ Module MDlib
         KlientID = inst("KlientID").Value
         Firmanamn = inst("Firmanamn").Value
         Prognamn = inst("Prognamn").Value
-        sokvag = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, inst("sokvag").Value)
+        sokvag = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, inst("sokvag").Value).TrimEnd("/"c, "\"c) & IO.Path.DirectorySeparatorChar
         vernr = GetType(MDlib).Assembly.GetName().Version.ToString()
         today = Format(Now, "yyyy-MM-dd")
 
