@@ -92,7 +92,7 @@ Public Class EmballageF
     Private Sub ReceptnrTB_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ReceptnrTB.KeyUp
         If e.KeyCode = Keys.Enter Then
             DataGridView1.DataSource.Table.Rows.Clear()
-            CreateDataSet()
+            DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
         End If
     End Sub
     Private Sub ReceptnrTB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceptnrTB.TextChanged
@@ -154,7 +154,7 @@ Public Class EmballageF
         ' DIREKT SPARA
         sparaEMB()
         DataGridView1.DataSource.Table.Rows.Clear()
-        CreateDataSet()
+        DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
     End Sub
     Private Sub sparaEMB()
         Dim strConnection, strSelect As String

@@ -131,14 +131,14 @@ Public Class LagerLoggF
         ' DataSource is a DataView, so this late-bound call clears the shared table before it is
         ' filled again.
         DataGridView1.DataSource.Table.Rows.Clear()
-        DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+        DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
         summering()
     End Sub
 
     Private Sub ProdnrTB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ProdnrTB.KeyUp
         If e.KeyCode = Keys.Enter Then
             DataGridView1.DataSource.Table.Rows.Clear()
-            DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+            DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
             summering()
         End If
     End Sub
@@ -146,14 +146,14 @@ Public Class LagerLoggF
     Private Sub IDnrTB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles IDnrTB.KeyUp
         If e.KeyCode = Keys.Enter Then
             DataGridView1.DataSource.Table.Rows.Clear()
-            DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+            DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
             summering()
         End If
     End Sub
     Private Sub FromTB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles FromTB.KeyUp
         If e.KeyCode = Keys.Enter Then
             DataGridView1.DataSource.Table.Rows.Clear()
-            DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+            DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
             summering()
         End If
     End Sub
@@ -292,7 +292,7 @@ Public Class LagerLoggF
     Private Sub TOMTB_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TOMTB.KeyUp
         If e.KeyCode = Keys.Enter Then
             DataGridView1.DataSource.Table.Rows.Clear()
-            DataGridView1.DataSource = CreateDataSet.Tables(0).DefaultView
+            DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
             summering()
         End If
     End Sub
