@@ -186,6 +186,9 @@ Public Class LagerLoggF
             PrintPreviewDialog1.ShowDialog()
         Else
             PrintDocument1.PrinterSettings.Copies = 1
+            ' A preview leaves its own print controller on the document; a print goes to the printer
+            ' through a standard one.
+            PrintDocument1.PrintController = New Printing.StandardPrintController()
             PrintDocument1.Print()
         End If
 

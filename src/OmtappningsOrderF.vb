@@ -360,6 +360,9 @@ Public Class OmtappningsOrderF
         Else
             ' Exactly one copy is printed when preview is off.
             Me.PrintDocument1.PrinterSettings.Copies = 1
+            ' A preview leaves its own print controller on the document; a print goes to the printer
+            ' through a standard one.
+            Me.PrintDocument1.PrintController = New Printing.StandardPrintController()
             Me.PrintDocument1.Print()
         End If
         nolla()

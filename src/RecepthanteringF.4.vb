@@ -286,6 +286,9 @@ End Sub
             End If
             ' Prints one copy once the preview closes, whichever way it was closed.
             PrintDocument1.PrinterSettings.Copies = 1
+            ' A preview leaves its own print controller on the document; a print goes to the printer
+            ' through a standard one.
+            PrintDocument1.PrintController = New Printing.StandardPrintController()
             PrintDocument1.Print()
             ' A new batch order is saved under the number it printed, and the series moves on. A
             ' reprint from batch history saves nothing.

@@ -11,6 +11,9 @@ Public Class Testform
 
         'Using direct PrintDocument Printing
         PrintDocument1.PrinterSettings.Copies = 1
+        ' A preview leaves its own print controller on the document; a print goes to the printer
+        ' through a standard one.
+        PrintDocument1.PrintController = New Printing.StandardPrintController()
         PrintDocument1.Print()
 
     End Sub
@@ -46,6 +49,7 @@ Public Class Testform
         ' With Document set, the chosen printer stays in PrintDocument1 for later direct prints.
         ' Cancel prints nothing.
         If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            PrintDocument1.PrintController = New Printing.StandardPrintController()
             PrintDocument1.Print()
         End If
 
@@ -60,6 +64,7 @@ Public Class Testform
     Private Sub DirektutskriftToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DirektutskriftToolStripMenuItem.Click
         ' Resets any copy count chosen earlier in the printer dialog.
         PrintDocument1.PrinterSettings.Copies = 1
+        PrintDocument1.PrintController = New Printing.StandardPrintController()
         PrintDocument1.Print()
     End Sub
 
@@ -67,6 +72,7 @@ Public Class Testform
     Private Sub VäljskrivareToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VäljskrivareToolStripMenuItem.Click
         PrintDialog1.Document = PrintDocument1
         If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            PrintDocument1.PrintController = New Printing.StandardPrintController()
             PrintDocument1.Print()
         End If
     End Sub

@@ -130,10 +130,13 @@ Public Class RegisterTests
         Kor(Sub()
                 Dim f = Formular.Testform
                 f.Show()
-                Dim sidor = 0
-                AddHandler f.PrintDocument1.EndPrint, Sub(s, e) sidor += 1
+                Dim utskrifter As New List(Of Boolean)
+                AddHandler f.PrintDocument1.EndPrint, Sub(s, e) utskrifter.Add(CType(s, PrintDocument).PrintController.IsPreview)
+                Using Svara(DialogResult.OK)
+                    f.Button2.PerformClick()
+                End Using
                 f.Button1.PerformClick()
-                Assert.Equal(1, sidor)
+                Assert.Equal({True, False}, {utskrifter.First(), utskrifter.Last()})
                 Dim bilder = Hjalp.Sidor(f.PrintDocument1)
                 Assert.Equal(1, bilder.Count)
                 Assert.True(Visar(bilder(0), "Large font Bold", New Font("Times New Roman", 14, FontStyle.Bold), 200, 50))

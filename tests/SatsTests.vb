@@ -42,9 +42,12 @@ Public Class SatsTests
                 Dim f = Satslage()
                 f.SatsViktTB.Text = "100"
                 Tangent(f.SatsViktTB, Keys.Enter)
+                Dim utskrifter As New List(Of Boolean)
+                AddHandler f.PrintDocument1.EndPrint, Sub(s, e) utskrifter.Add(CType(s, PrintDocument).PrintController.IsPreview)
                 Using Svara(DialogResult.OK)
                     f.Spara.PerformClick()
                 End Using
+                Assert.Equal({True, False}, {utskrifter.First(), utskrifter.Last()})
                 Assert.Equal({25.0, 75.0}, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '1' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"R1", "R1"}, Sql("Recept", "SELECT Receptnr FROM satsark WHERE Satsnr = '1'").Cast(Of String))
                 Dim sida = Hjalp.Sidor(f.PrintDocument1)(0)
