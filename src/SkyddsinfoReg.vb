@@ -76,7 +76,8 @@ Public Class SkyddsinfoReg
     Private Sub Spara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Spara.Click
         ' Update only runs when there are pending edits. If it throws, AcceptChanges is skipped
         ' and the unsaved edits stay in the grid.
-        If ds.GetChanges() IsNot Nothing Then dtAdapter.Update(ds.Tables(0))
+        ' Under Mono, clicking the grid's new-row line leaves an empty added row in the table; it is not saved.
+        If ds.GetChanges() IsNot Nothing Then dtAdapter.Update(ds.Tables(0).Rows.Cast(Of DataRow).Where(Function(rad) rad.RowState <> DataRowState.Added OrElse Not rad.ItemArray.All(Function(v) IsDBNull(v))).ToArray())
         ds.AcceptChanges()
     End Sub
 

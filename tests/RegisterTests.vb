@@ -16,9 +16,10 @@ Public Class RegisterTests
                 Receptrad("R1", "Vit grund", 0, "P1", 10)
                 Dim s = Formular.SynonymF
                 s.Show()
+                Tabell(s.DataGridView1).Rows.Add()
                 Tabell(s.DataGridView1).Rows.Add("R1", "P9")
                 s.Spara.PerformClick()
-                Assert.Equal({"P9"}, Sql("Recept", "SELECT Synprodnr FROM synonymreg WHERE Receptnr = 'R1'").Cast(Of String))
+                Assert.Equal({"P9"}, Sql("Recept", "SELECT Synprodnr FROM synonymreg").Cast(Of String))
                 Dim o = Formular.OmtappningsOrderF
                 o.Show()
                 o.ReceptkodCB.SelectedItem = "R1"
@@ -76,9 +77,10 @@ Public Class RegisterTests
         Kor(Sub()
                 Dim f = Formular.SkyddsinfoReg
                 f.Show()
+                Tabell(f.DataGridView1).Rows.Add()
                 Tabell(f.DataGridView1).Rows.Add("R1", "Skyddsblad 3", "Pärm F2")
                 f.Spara.PerformClick()
-                Assert.Equal({"Skyddsblad 3"}, Sql("Recept", "SELECT Skyddsblad FROM skyddsinfo WHERE Receptnr = 'R1'").Cast(Of String))
+                Assert.Equal({"Skyddsblad 3"}, Sql("Recept", "SELECT Skyddsblad FROM skyddsinfo").Cast(Of String))
             End Sub)
     End Sub
 
