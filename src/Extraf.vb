@@ -262,7 +262,7 @@ Public Class ExtraF
             receptnamn = nullhantering(MysqlRec.Item("receptnamn"), "S")
 
             prodnr = nullhantering(MysqlRec.Item("prodnr"), "S")
-            prodnamn = nullhantering(MysqlRec.Item("prodnr"), "S")
+            prodnamn = nullhantering(MysqlRec.Item("prodnamn"), "S")
             antal = nullhantering(MysqlRec.Item("vikt"), "T")
             datum = nullhantering(MysqlRec.Item("datum"), "S")
 

@@ -114,7 +114,7 @@ Public Class RegisterTests
         Kor(Sub()
                 Sql("Recept", "INSERT INTO recepttillf (Receptnr, Ordning, Receptnamn, Prodnr, Vikt) VALUES ('R7', 0, 'Grå', 'P1', 4.5), ('R7', 1, 'Grå', 'P2', 5.5)")
                 Sql("Recept", "INSERT INTO produktembtillf (Receptnr, Emb, Vikt, Tolerans) VALUES ('R7', 'Fat', 180, 500)")
-                Sql("Recept", "INSERT INTO satsarktillf (Satsnr, Ordning, Receptnr, Prodnr, Vikt, Datum) VALUES ('77', 0, 'R7', 'P1', 45, '2026-01-02')")
+                Sql("Recept", "INSERT INTO satsarktillf (Satsnr, Ordning, Receptnr, Prodnr, Prodnamn, Vikt, Datum) VALUES ('77', 0, 'R7', 'P1', 'Titandioxid', 45, '2026-01-02')")
                 Dim f = Formular.ExtraF
                 f.Show()
                 f.Button3.PerformClick()
@@ -123,6 +123,7 @@ Public Class RegisterTests
                 Assert.Equal({4.5, 5.5}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R7' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"Fat"}, Sql("Recept", "SELECT Emballage FROM produktemb WHERE Receptnr = 'R7'").Cast(Of String))
                 Assert.Equal({45.0}, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '77'").Cast(Of Double))
+                Assert.Equal({"Titandioxid"}, Sql("Recept", "SELECT Prodnamn FROM satsark WHERE Satsnr = '77'").Cast(Of String))
                 Assert.Equal({"1", "1"}, {f.Label1.Text, f.Label3.Text})
             End Sub)
     End Sub
