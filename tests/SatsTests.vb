@@ -14,6 +14,21 @@ Public Class SatsTests
         Return f
     End Function
 
+    ''' <summary>R1 chosen with batch weight 100: lines 25 and 75.</summary>
+    Private Function Order() As RecepthanteringF
+        Dim f = Satslage()
+        f.SatsViktTB.Text = "100"
+        Tangent(f.SatsViktTB, Keys.Enter)
+        Return f
+    End Function
+
+    ''' <summary>Utskrift, its preview answered.</summary>
+    Private Sub Skriv(ByVal f As RecepthanteringF)
+        Using Svara(DialogResult.OK)
+            f.Spara.PerformClick()
+        End Using
+    End Sub
+
     Private Function Kolumn(ByVal f As RecepthanteringF, ByVal c As Integer) As Double()
         Return {CDbl(f.DataGridView1(c, 0).Value), CDbl(f.DataGridView1(c, 1).Value)}
     End Function
@@ -39,14 +54,10 @@ Public Class SatsTests
     <Fact>
     Public Sub PrintedOrderIsSavedUnderItsNumberAndTheNextGetsTheNext()
         Kor(Sub()
-                Dim f = Satslage()
-                f.SatsViktTB.Text = "100"
-                Tangent(f.SatsViktTB, Keys.Enter)
+                Dim f = Order()
                 Dim utskrifter As New List(Of Boolean)
                 AddHandler f.PrintDocument1.EndPrint, Sub(s, e) utskrifter.Add(CType(s, PrintDocument).PrintController.IsPreview)
-                Using Svara(DialogResult.OK)
-                    f.Spara.PerformClick()
-                End Using
+                Skriv(f)
                 Assert.Equal({True, False}, {utskrifter.First(), utskrifter.Last()})
                 Assert.Equal({25.0, 75.0}, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '1' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"R1", "R1"}, Sql("Recept", "SELECT Receptnr FROM satsark WHERE Satsnr = '1'").Cast(Of String))
@@ -54,9 +65,7 @@ Public Class SatsTests
                 Assert.True(Visar(sida, "Batch nr: 2", LargeFontB, 580, 8))
                 Assert.True(Visar(sida, rightpad("75.000"), SmallFontR, 160, 216))
                 Assert.False(Visar(sida, rightpad("37.500"), SmallFontR, 160, 216))
-                Using Svara(DialogResult.OK)
-                    f.Spara.PerformClick()
-                End Using
+                Skriv(f)
                 Assert.Equal(2, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '2'").Count)
                 Assert.Equal("3", getnummer("Kolla", "Nästa satsnr"))
             End Sub)
@@ -65,12 +74,8 @@ Public Class SatsTests
     <Fact>
     Public Sub BatchHistoryLoadsAndDeletesABatchLoggingEachLine()
         Kor(Sub()
-                Dim f = Satslage()
-                f.SatsViktTB.Text = "100"
-                Tangent(f.SatsViktTB, Keys.Enter)
-                Using Svara(DialogResult.OK)
-                    f.Spara.PerformClick()
-                End Using
+                Dim f = Order()
+                Skriv(f)
                 f.ReceptkodCB.SelectedIndex = 1
                 f.SatsHisRB.Checked = True
                 Assert.Equal({"1 - Vit grund - " & today}, f.ReceptkodCB.Items.Cast(Of String))
