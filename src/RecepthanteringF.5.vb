@@ -184,12 +184,13 @@ Partial Public Class RecepthanteringF
         ' result is "R100".
         Rreceptnr = Microsoft.VisualBasic.Right(Rreceptnr, Len(Rreceptnr) - InStr(Rreceptnr, "- ") - 1)
         ' In history mode the saved batch is loaded. Otherwise the recipe and its packaging are
-        ' loaded.
+        ' loaded and its code put in Kod.
         If SatsHisRB.Checked = True Then
             getsats(Rreceptnr)
         Else
             getrecept(Rreceptnr)
             hamtaforpack(Rreceptnr)
+            RKodTB.Text = Rreceptnr
         End If
         ReceptnamnTB.Text = Rreceptnamn
         ReceptkodCB.Text = Rreceptnr

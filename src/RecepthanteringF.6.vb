@@ -34,6 +34,7 @@ Partial Public Class RecepthanteringF
         ll = 1
 
         If objReader.HasRows Then
+            FargkodCB.Items.Clear()
             Do While objReader.Read = True
                 Rfargkod = MDlib.nullhantering(objReader("fargkod"), "S")
                 Rreceptnr = MDlib.nullhantering(objReader("receptnr"), "S")

@@ -101,6 +101,13 @@ Public Class SatsTests
                 Assert.Equal("Blå lack", f.ReceptnamnTB.Text)
                 Assert.Equal({"P2", "Sikta"}, {f.DataGridView1(1, 0).Value, f.DataGridView1(3, 0).Value})
                 Assert.Equal("10.000", f.ReceptViktTB.Text)
+                f.SatsViktTB.Text = "20"
+                Tangent(f.SatsViktTB, Keys.Enter)
+                Skriv(f)
+                Assert.Equal({"R2"}, Sql("Recept", "SELECT Receptnr FROM satsark WHERE Satsnr = '1'").Cast(Of String))
+                f.ReceptRegRB.Checked = True
+                f.SatsRB.Checked = True
+                Assert.Equal({"RAL5005 - R2", "RAL9010 - R1"}, f.FargkodCB.Items.Cast(Of String))
             End Sub)
     End Sub
 
