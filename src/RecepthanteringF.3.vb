@@ -349,7 +349,7 @@ Partial Public Class RecepthanteringF
         ' The order of these steps is kept: save the lines, then the remark, then
         ' hamptainnerecept.
         saverecept(Rreceptnr)
-        sparanmarkning(Rreceptnr)
+        sparanmarkning(RKodTB.Text)
         hamptainnerecept()
 
     End Sub

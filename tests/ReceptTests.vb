@@ -59,6 +59,13 @@ Public Class ReceptTests
                 Assert.Equal({35.0, 20.0}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"Ny text"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R1'").Cast(Of String))
                 Assert.Equal(1, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R2'").Count)
+                f.RKodTB.Text = "R3"
+                f.ReceptnamnTB.Text = "Ny grund"
+                f.AnmarkningL.Text = "Ny anm"
+                f.SparaReceptB.PerformClick()
+                Assert.Equal(2, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R3'").Count)
+                Assert.Equal({"Ny anm"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R3'").Cast(Of String))
+                Assert.Equal({"Ny text"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R1'").Cast(Of String))
             End Sub)
     End Sub
 
