@@ -93,6 +93,14 @@ Module MDlib
         Return CStr(text).PadLeft(12)
     End Function
 
+    ''' <summary>
+    ''' The table's rows for an adapter's Update, but an empty added one: under Mono, clicking a
+    ''' grid's new-row line leaves such a row in the bound table, and it is not saved.
+    ''' </summary>
+    Public Function sparbararader(ByVal tabell As DataTable) As DataRow()
+        Return tabell.Rows.Cast(Of DataRow).Where(Function(rad) rad.RowState <> DataRowState.Added OrElse Not rad.ItemArray.All(Function(v) IsDBNull(v))).ToArray()
+    End Function
+
     Private Function anslutning(ByVal databas As String) As OdbcConnection
         Dim cn As New OdbcConnection("DSN=" & odbcsourcer & "; Database=" & databas & ";Uid=v2000;Pwd=" & odbclosen)
         cn.Open()

@@ -48,8 +48,7 @@ Public Class SynonymF
     End Sub
 
     Private Sub Spara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Spara.Click
-        ' Under Mono, clicking the grid's new-row line leaves an empty added row in the table; it is not saved.
-        If ds.GetChanges() IsNot Nothing Then dtAdapter.Update(ds.Tables(0).Rows.Cast(Of DataRow).Where(Function(rad) rad.RowState <> DataRowState.Added OrElse Not rad.ItemArray.All(Function(v) IsDBNull(v))).ToArray())
+        If ds.GetChanges() IsNot Nothing Then dtAdapter.Update(sparbararader(ds.Tables(0)))
         ds.AcceptChanges()
     End Sub
 
