@@ -274,6 +274,15 @@ Partial Public Class RecepthanteringF
     End Sub
 
     ''' <summary>
+    ''' Mono hides the cell editor while it still holds the focus and passes the focus on to
+    ''' ReceptkodCB, so the Enter that ends the edit would never reach DataGridView1_KeyUp. The
+    ''' focus is taken back only while the editor holds it, not when the user leaves the grid.
+    ''' </summary>
+    Private Sub DataGridView1_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellValidated
+        If DataGridView1.EditingControl IsNot Nothing AndAlso DataGridView1.EditingControl.Focused Then DataGridView1.Focus()
+    End Sub
+
+    ''' <summary>
     ''' A batch weight typed in column 6 of the edited row sets the factor for all rows. For
     ''' example, 35 typed against a recipe weight of 10 gives 3.5, so a 4 line becomes 14.
     ''' </summary>

@@ -37,7 +37,12 @@ Public Class ReceptTests
                 Dim g = f.DataGridView1
                 f.Recept100B.PerformClick()
                 Assert.Equal({60.0, 40.0}, {CDbl(g(4, 0).Value), CDbl(g(4, 1).Value)})
-                g(1, 2).Value = "P1"
+                g.Focus()
+                g.CurrentCell = g(1, 2)
+                g.BeginEdit(True)
+                g.EditingControl.Text = "P1"
+                g.EndEdit()
+                Assert.Same(g, f.ActiveControl)
                 g.CurrentCell = g(1, 3)
                 Tangent(g, Keys.Enter)
                 Assert.Equal("Titandioxid", g(2, 2).Value)
