@@ -79,7 +79,7 @@ Public Class EmballageF
     End Sub
     Private Sub Spara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Spara.Click
         If Not ds.GetChanges() Is Nothing Then
-            dtAdapter.Update(ds.Tables(0))
+            dtAdapter.Update(sparbararader(ds.Tables(0)))
         End If
         ds.AcceptChanges()
     End Sub

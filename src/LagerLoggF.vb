@@ -122,7 +122,7 @@ Public Class LagerLoggF
     Private Sub Spara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Spara.Click
         ' If Update throws, AcceptChanges is not reached and the pending changes stay in ds.
         If ds.GetChanges() IsNot Nothing Then
-            dtAdapter.Update(ds.Tables(0))
+            dtAdapter.Update(sparbararader(ds.Tables(0)))
         End If
         ds.AcceptChanges()
     End Sub

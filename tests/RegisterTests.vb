@@ -62,6 +62,7 @@ Public Class RegisterTests
                 Dim rad = Tabell(g).Rows.Cast(Of DataRow).Single(Function(r) CStr(r(2)) = "Hink 5 L")
                 rad("Vikt") = 5.5
                 rad("Tolerans") = 40
+                Tabell(g).Rows.Add()
                 f.Spara.PerformClick()
                 Assert.Equal({5.5}, Sql("Recept", "SELECT Vikt FROM produktemb WHERE Emballage = 'Hink 5 L' AND Receptnr = 'R1'").Cast(Of Double))
                 Dim i = Tabell(g).Rows.IndexOf(rad)
@@ -104,6 +105,7 @@ Public Class RegisterTests
                     Klicka(f.Gnamn)
                 End Using
                 t.Rows(0)("Antal") = -3
+                t.Rows.Add()
                 f.Spara.PerformClick()
                 Assert.Equal({-3.0}, Sql("NMny", "SELECT Antal FROM lagerlogg WHERE Prodnr = 'AB13'").Cast(Of Double))
             End Sub)
