@@ -90,11 +90,14 @@ Partial Public Class RecepthanteringF
         Dim connect As String = "DSN=" & odbcsourcer & "; Database=" & receptdatabas & " ;Uid=v2000;Pwd=" & odbclosen
         Dim cn As Odbc.OdbcConnection = New Odbc.OdbcConnection(connect)
         cn.Open()
+        ' The delete and the inserts run in one transaction, so the old lines stay if an insert fails.
+        Dim tr As Odbc.OdbcTransaction = cn.BeginTransaction()
         'Borttaging av varje efter spara
         mySqlQueryS = "DELETE FROM Recept "
         mySqlQueryS += " Where receptnr = ? "
 
         Dim cmds As Odbc.OdbcCommand = New Odbc.OdbcCommand(mySqlQueryS, cn)
+        cmds.Transaction = tr
         cmds.Parameters.AddWithValue("receptnr", nullhantering(RKodTB.Text, "S"))
         cmds.ExecuteNonQuery()
 
@@ -174,11 +177,19 @@ Partial Public Class RecepthanteringF
                 cmd1.Parameters.AddWithValue("Fargkod", nullhantering(FargkodCB.Text, "S"))
                 cmd1.Parameters.AddWithValue("Status", StatusCB.Text)
                 cmd1.Parameters.AddWithValue("SiKod", nullhantering(RSIkod, "S"))
-                cmd1.ExecuteNonQuery()
+                cmd1.Transaction = tr
+                Try
+                    cmd1.ExecuteNonQuery()
+                Catch
+                    tr.Rollback()
+                    cn.Close()
+                    Throw
+                End Try
 
             End If
         Next
 
+        tr.Commit()
         cn.Close()
 
     End Function

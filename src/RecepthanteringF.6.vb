@@ -117,8 +117,8 @@ Partial Public Class RecepthanteringF
 
     ''' <summary>
     ''' The old remark is deleted before the new one is inserted, so each recipe keeps a single
-    ''' remark row. Both statements use one connection with no transaction. The function returns
-    ''' "YES" only when both statements ran.
+    ''' remark row. Both statements run in one transaction, so the old remark stays if the insert
+    ''' fails. The function returns "YES" only when both statements ran.
     ''' </summary>
     Public Function sparanmarkning(ByVal rnr)
         Dim objConn As OdbcConnection
@@ -131,11 +131,13 @@ Partial Public Class RecepthanteringF
 
         ' Open the connection to the database
         objConn.Open()
+        Dim tr As OdbcTransaction = objConn.BeginTransaction()
         sqlstring = "DELETE FROM anmarkning "
         sqlstring &= " Where receptnr = ? "
 
         ' Create an ODBC command object for the SQL statement
         objCmd = New OdbcCommand(sqlstring, objConn)
+        objCmd.Transaction = tr
         objCmd.Parameters.AddWithValue("receptnr", Convert.ToString(rnr))
 
         ' Execute the SQL statement.
@@ -159,11 +161,19 @@ Partial Public Class RecepthanteringF
 
         ' Create an ODBC command object for the SQL statement
         objCmd = New OdbcCommand(sqlstring, objConn)
+        objCmd.Transaction = tr
         objCmd.Parameters.AddWithValue("receptnr", Convert.ToString(rnr))
         objCmd.Parameters.AddWithValue("AnmText", Convert.ToString(MDlib.kommatillpunkt(MDlib.nullhantering(AnmarkningL.Text, "S"))))
 
         ' Execute the SQL statement.
-        objCmd.ExecuteNonQuery()
+        Try
+            objCmd.ExecuteNonQuery()
+        Catch
+            tr.Rollback()
+            objConn.Close()
+            Throw
+        End Try
+        tr.Commit()
         objConn.Close()
         sparanmarkning = "YES"
     End Function

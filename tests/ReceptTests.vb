@@ -71,6 +71,10 @@ Public Class ReceptTests
                 Assert.Equal(2, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R3'").Count)
                 Assert.Equal({"Ny anm"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R3'").Cast(Of String))
                 Assert.Equal({"Ny text"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R1'").Cast(Of String))
+                f.RKodTB.Text = "R1"
+                f.DataGridView1(3, 1).Value = New String("x"c, 81)
+                Assert.ThrowsAny(Of Exception)(Sub() f.SparaReceptB.PerformClick())
+                Assert.Equal({35.0, 20.0}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of Double))
             End Sub)
     End Sub
 
