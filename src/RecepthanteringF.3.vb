@@ -42,6 +42,7 @@ Partial Public Class RecepthanteringF
             DataGridView1.Item(2, rn - 1).Value = Rprodnamn
             DataGridView1.Item(3, rn - 1).Value = Rextratext
             DataGridView1.Item(4, rn - 1).Value = Rvikt
+            DataGridView1.Item(7, rn - 1).Value = Rlagertyp
             DataGridView1.Item(8, rn - 1).Value = pantal   'OBS OBS orginal 12 !!
             ' A line is flagged "OBS" when its stock (pantal) minus pbestpunkt is zero or below.
             If pantal - pbestpunkt <= 0 Then
@@ -108,7 +109,7 @@ Partial Public Class RecepthanteringF
             Rextratext = DataGridView1.Rows(ir).Cells(3).Value
             Rvikt = DataGridView1.Rows(ir).Cells(4).Value
             Rstvikt1 = DataGridView1.Rows(ir).Cells(4).Value
-            Rlagertyp = DataGridView1.Rows(ir).Cells(5).Value
+            Rlagertyp = DataGridView1.Rows(ir).Cells(7).Value
             Rversion = DataGridView1.Rows(ir).Cells(6).Value
             RSIkod = DataGridView1.Rows(ir).Cells(6).Value
             Rstatus = DataGridView1.Rows(ir).Cells(6).Value

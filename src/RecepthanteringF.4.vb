@@ -398,6 +398,7 @@ End Sub
             Rextratext = DataGridView1.Rows(r).Cells(3).Value
             Rvikt = DataGridView1.Rows(r).Cells(5).Value
             Rstvikt1 = DataGridView1.Rows(r).Cells(5).Value
+            Rlagertyp = DataGridView1.Rows(r).Cells(7).Value
             Rversion = DataGridView1.Rows(r).Cells(6).Value
             RSIkod = DataGridView1.Rows(r).Cells(6).Value
             Rstatus = DataGridView1.Rows(r).Cells(6).Value

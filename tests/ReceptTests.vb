@@ -9,6 +9,7 @@ Public Class ReceptTests
         Receptrad("R1", "Vit grund", 0, "P1", 30)
         Receptrad("R1", "Vit grund", 1, "P2", 20)
         Receptrad("R2", "Blå lack", 0, "P2", 10)
+        Sql("Recept", "UPDATE recept SET LagerTyp = 'Tank' WHERE Prodnr = 'P1'")
         Sql("Recept", "INSERT INTO anmarkning (Receptnr, AnmText) VALUES (?,?)", "R1", "Rör väl")
         Dim f = Formular.RecepthanteringF
         f.Show()
@@ -26,6 +27,7 @@ Public Class ReceptTests
                 Dim g = f.DataGridView1
                 Assert.Equal({"P1", "Titandioxid", "5", "OBS"}, {g(1, 0).Value, g(2, 0).Value, CStr(g(8, 0).Value), g(0, 0).Value})
                 Assert.Equal({"P2", "Bindemedel", "7", ""}, {g(1, 1).Value, g(2, 1).Value, CStr(g(8, 1).Value), g(0, 1).Value})
+                Assert.Equal({"Tank", ""}, {g(7, 0).Value, g(7, 1).Value})
                 Assert.Equal({"Vit grund", "R1", "Rör väl", "50.000"}, {f.ReceptnamnTB.Text, f.RKodTB.Text, f.AnmarkningL.Text, f.ReceptViktTB.Text})
             End Sub)
     End Sub
@@ -62,6 +64,7 @@ Public Class ReceptTests
                 f.SparaReceptB.PerformClick()
                 Assert.Equal({"P1", "P2"}, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of String))
                 Assert.Equal({35.0, 20.0}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of Double))
+                Assert.Equal({"Tank", ""}, Sql("Recept", "SELECT LagerTyp FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of String))
                 Assert.Equal({"Ny text"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R1'").Cast(Of String))
                 Assert.Equal(1, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R2'").Count)
                 f.RKodTB.Text = "R3"

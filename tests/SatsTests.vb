@@ -8,6 +8,7 @@ Public Class SatsTests
         Receptrad("R1", "Vit grund", 0, "P1", 12.5, , "RAL9010", "Rör")
         Receptrad("R1", "Vit grund", 1, "P2", 37.5, , "RAL9010")
         Receptrad("R2", "Blå lack", 0, "P2", 10, , "RAL5005", "Sikta")
+        Sql("Recept", "UPDATE recept SET LagerTyp = IF(Prodnr = 'P1', 'Tank', 'Fat')")
         Dim f = Formular.RecepthanteringF
         f.Show()
         f.ReceptkodCB.SelectedIndex = 0
@@ -61,6 +62,7 @@ Public Class SatsTests
                 Assert.Equal({True, False}, {utskrifter.First(), utskrifter.Last()})
                 Assert.Equal({25.0, 75.0}, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '1' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"R1", "R1"}, Sql("Recept", "SELECT Receptnr FROM satsark WHERE Satsnr = '1'").Cast(Of String))
+                Assert.Equal({"Tank", "Fat"}, Sql("Recept", "SELECT LagerTyp FROM satsark WHERE Satsnr = '1' ORDER BY Ordning").Cast(Of String))
                 Dim sida = Hjalp.Sidor(f.PrintDocument1)(0)
                 Assert.True(Visar(sida, "Batch nr: 2", LargeFontB, 580, 8))
                 Assert.True(Visar(sida, rightpad("75.000"), SmallFontR, 160, 216))
