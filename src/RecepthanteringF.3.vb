@@ -385,9 +385,11 @@ Partial Public Class RecepthanteringF
         Dim Newsatsvikt, Currentsatsvikt As Double
 
         ' Column 4 is overwritten in place so the lines sum to 100. For a total of 250, a 50 line
-        ' becomes 20. The original weights are not kept.
+        ' becomes 20. The original weights are not kept. With no recipe weight shown there is
+        ' nothing to scale.
         Newsatsvikt = 100
-        Currentsatsvikt = CDbl(ReceptViktTB.Text)
+        Currentsatsvikt = nullhantering(ReceptViktTB.Text, "T")
+        If Currentsatsvikt = 0 Then Exit Sub
 
         For i As Integer = 0 To rr
             DataGridView1.Rows(i).Cells(4).Value = DataGridView1.Rows(i).Cells(4).Value * (Newsatsvikt / Currentsatsvikt)

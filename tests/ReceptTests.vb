@@ -96,6 +96,8 @@ Public Class ReceptTests
                 Assert.Empty(Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R1'"))
                 Assert.Equal(1, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R2'").Count)
                 Assert.Equal({"R2 - Blå lack - Aktiv"}, f.ReceptkodCB.Items.Cast(Of String))
+                f.Recept100B.PerformClick()
+                Assert.Equal("", f.ReceptViktTB.Text)
             End Sub)
     End Sub
 
