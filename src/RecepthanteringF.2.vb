@@ -27,7 +27,7 @@ Partial Public Class RecepthanteringF
 
         ' With On Error Resume Next a failing statement is skipped and the next one runs, so the
         ' combo text is still set to "Välj recept" and Close is still called even when Open or the
-        ' query fails.
+        ' query fails. The user is then shown the error.
         On Error Resume Next
         Dim databasen As OdbcConnection
         Dim SQL As String
@@ -80,6 +80,7 @@ Partial Public Class RecepthanteringF
         End If
         ReceptkodCB.Text = "Välj recept"
         databasen.Close()
+        If Err.Number <> 0 Then MessageBox.Show(Err.Description, "Fel")
     End Sub
 
 

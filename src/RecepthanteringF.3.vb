@@ -14,7 +14,7 @@ Partial Public Class RecepthanteringF
         Dim cmd1 As Odbc.OdbcCommand = New Odbc.OdbcCommand(mySqlQueryR, cn)
         cmd1.Parameters.AddWithValue("receptnr", receptnr)
         ' CommandBehavior.CloseConnection closes cn together with the reader. With On Error Resume
-        ' Next above, a failed open or query is skipped and the function still returns "Yes".
+        ' Next above, a failed open or query is skipped and the function returns "No".
         Dim dr1 As Odbc.OdbcDataReader = cmd1.ExecuteReader(CommandBehavior.CloseConnection)
         ' rn is 1-based, so grid row rn - 1 receives the current record; rows come in ordning
         ' order, which saverecept writes from the grid row index.
@@ -64,6 +64,7 @@ Partial Public Class RecepthanteringF
         StatusCB.Text = Rstatus 'Fot receptregistratorn
         RVersionL.Text = Rversion
         FargkodCB.Text = Rfargkod
+        If Err.Number <> 0 Then getrecept = "No"
 
     End Function
 

@@ -103,7 +103,7 @@ Partial Public Class RecepthanteringF
     End Sub
     ''' <summary>
     ''' Loads one saved batch into the grid, with rows in "ordning" order. Because of On Error
-    ''' Resume Next, a failing step is skipped and the function still returns "Yes".
+    ''' Resume Next, a failing step is skipped, and the function then returns "No".
     ''' </summary>
     Public Function getsats(ByVal satsnr As String)
         On Error Resume Next
@@ -170,6 +170,7 @@ Partial Public Class RecepthanteringF
         RVersionL.Text = Rversion
 
         FargkodCB.Text = Rfargkod
+        If Err.Number <> 0 Then getsats = "No"
 
     End Function
 

@@ -1,5 +1,23 @@
-''' <summary>The error paths that the jobs rest on: an unknown recipe, an empty batch weight, an unknown product.</summary>
+''' <summary>The error paths that the jobs rest on: an unknown recipe, an empty batch weight, an unknown product, an unreachable database.</summary>
 Public Class FelTests
+
+    <Fact>
+    Public Sub UnreachableDatabaseIsShownWhenTheRecipesAreListed()
+        Kor(Sub()
+                Dim f = Formular.RecepthanteringF
+                f.Show()
+                Dim kalla = odbcsourcer
+                odbcsourcer = "Saknas"
+                Try
+                    Using Svara(DialogResult.OK)
+                        f.RKodTB.Text = "R"
+                    End Using
+                Finally
+                    odbcsourcer = kalla
+                End Try
+                Assert.Equal({"Fel"}, Besvarade)
+            End Sub)
+    End Sub
 
     <Fact>
     Public Sub UnknownRecipeChoiceLeavesAnEmptyGrid()

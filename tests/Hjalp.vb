@@ -116,12 +116,17 @@ Module Hjalp
         GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
     End Sub
 
+    ''' <summary>The captions of the dialogs that Svara answered.</summary>
+    Public ReadOnly Besvarade As New List(Of String)
+
     ''' <summary>Answers every modal dialog (message box, preview) with the result until disposed.</summary>
     Public Function Svara(ByVal svar As DialogResult) As System.Windows.Forms.Timer
+        Besvarade.Clear()
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms
                                    If f.Modal Then
+                                       Besvarade.Add(f.Text)
                                        f.DialogResult = svar
                                        Exit For
                                    End If
