@@ -47,6 +47,7 @@ Partial Public Class RecepthanteringF
                 End If
             Loop
         Else
+            objReader.Close()
             Exit Sub
         End If
         'stänger förbindelsen till databasen
@@ -90,6 +91,7 @@ Partial Public Class RecepthanteringF
                 hamtaanmarkning = MDlib.nullhantering(objReader("AnmText"), "S")
             Loop
         Else
+            objReader.Close()
             Exit Function
         End If
 
@@ -297,9 +299,11 @@ Partial Public Class RecepthanteringF
                 pagenr = pagenr + 1
                 sidpos = 100
                 newpage = newpage + 1
+                objReader.Close()
                 Exit Sub
             End If
         Loop
+        objReader.Close()
         ' This is only reached once all rows are printed. Clearing the cursor lets the next
         ' preview or print start from the beginning.
         ingreceptnr = ""
