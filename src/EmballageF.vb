@@ -147,11 +147,12 @@ Public Class EmballageF
 
 
     ''' <summary>
-    ''' Choosing an entry inserts a new packaging row at once. The grid is then cleared and refilled
-    ''' so the new row shows.
+    ''' Choosing an entry saves the grid's edits and inserts a new packaging row at once. The grid
+    ''' is then cleared and refilled so the new row shows.
     ''' </summary>
     Private Sub FrEmballageCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FrEmballageCB.SelectedIndexChanged
         ' DIREKT SPARA
+        Spara_Click(sender, e)
         sparaEMB()
         DataGridView1.DataSource.Table.Rows.Clear()
         DataGridView1.DataSource = New DataView(CreateDataSet.Tables(0))
@@ -191,8 +192,11 @@ Public Class EmballageF
         cmd = New OdbcCommand(strSelect, sqlConnection1)
         cmd.Parameters.AddWithValue("Receptnr", ReceptnrTB.Text)
         cmd.Parameters.AddWithValue("Emballage", FrEmballageCB.Text)
-        cmd.ExecuteNonQuery()
-        sqlConnection1.Close()
+        Try
+            cmd.ExecuteNonQuery()
+        Finally
+            sqlConnection1.Close()
+        End Try
     End Sub
 
 End Class

@@ -49,6 +49,7 @@ Public Class RegisterTests
     Public Sub EmballageListsInsertsSavesAndHandsBackToTheOrder()
         Kor(Sub()
                 Produkt("E1", "Hink 5 L", , "EMB")
+                Produkt("E2", "Säck 25 kg", , "EMB")
                 Sql("Recept", "INSERT INTO produktemb (MyTimeStamp, Receptnr, Emballage, Vikt, Tolerans) VALUES ('1', 'R1', 'Fat 200 L', 180, 500)")
                 Sql("Recept", "INSERT INTO produktemb (MyTimeStamp, Receptnr, Emballage, Vikt, Tolerans) VALUES ('2', 'R2', 'Burk 1 L', 1, 10)")
                 Dim f = Formular.EmballageF
@@ -65,11 +66,15 @@ Public Class RegisterTests
                 Tabell(g).Rows.Add()
                 f.Spara.PerformClick()
                 Assert.Equal({5.5}, Sql("Recept", "SELECT Vikt FROM produktemb WHERE Emballage = 'Hink 5 L' AND Receptnr = 'R1'").Cast(Of Double))
+                rad("Tolerans") = 45
+                f.FrEmballageCB.SelectedItem = "Säck 25 kg"
+                Assert.Equal({45.0}, Sql("Recept", "SELECT Tolerans FROM produktemb WHERE Emballage = 'Hink 5 L'").Cast(Of Double))
+                rad = Tabell(g).Rows.Cast(Of DataRow).Single(Function(r) CStr(r(2)) = "Hink 5 L")
                 Dim i = Tabell(g).Rows.IndexOf(rad)
                 g.CurrentCell = g(2, i)
                 GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(2, i)})
                 Dim o = Formular.OmtappningsOrderF
-                Assert.Equal({"Hink 5 L", "5.5", "40"}, {o.EMBTB.Text, o.ViktTB.Text, o.ToleransTB.Text})
+                Assert.Equal({"Hink 5 L", "5.5", "45"}, {o.EMBTB.Text, o.ViktTB.Text, o.ToleransTB.Text})
             End Sub)
     End Sub
 
