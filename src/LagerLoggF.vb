@@ -48,6 +48,7 @@ Public Class LagerLoggF
         ' January of the current year.
         FromTB.Text = Microsoft.VisualBasic.Left(today, 5) & "01-01"
         TOMTB.Text = today
+        summering()
         AvslutaK.Select()
     End Sub
     Public Function CreateDataSet() As DataSet
@@ -239,12 +240,12 @@ Public Class LagerLoggF
         For rad As Integer = i To DataGridView1.RowCount - 2
 
 
-            pprodnr = (DataGridView1.Rows(rad).Cells("Prodnr").Value)
+            pprodnr = nullhantering(DataGridView1.Rows(rad).Cells("Prodnr").Value, "S")
 
             Prodid = MDlib.hamptaprodukt("LikaNr")
-            ldatum = (DataGridView1.Rows(rad).Cells("datum").Value)
-            llantal = (DataGridView1.Rows(rad).Cells("antal").Value)
-            lid = (DataGridView1.Rows(rad).Cells("id").Value)
+            ldatum = nullhantering(DataGridView1.Rows(rad).Cells("datum").Value, "S")
+            llantal = nullhantering(DataGridView1.Rows(rad).Cells("antal").Value, "T")
+            lid = nullhantering(DataGridView1.Rows(rad).Cells("id").Value, "S")
 
             Dim sida As String
             sida = rad.ToString
@@ -282,7 +283,7 @@ Public Class LagerLoggF
 
         printHeight = printHeight + 25
         e.Graphics.DrawString("Summa", MDlib.SmallFontB, MDlib.BlackFont, 280, printHeight)
-        ' SummaL must hold a number, and only summering writes it.
+        ' SummaL holds a number, since Load and every refresh run summering.
         e.Graphics.DrawString(rightpad(Format((CType(SummaL.Text, Double)), "###,##0.00")), MDlib.SmallFontB, MDlib.BlackFont, 520, printHeight)
         e.HasMorePages = False
         i = 0

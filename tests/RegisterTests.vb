@@ -99,6 +99,7 @@ Public Class RegisterTests
                 Lager("AB14", 9, "IN3", "2025-03-01")
                 Dim f = Formular.LagerLoggF
                 f.Show()
+                Assert.Single(Hjalp.Sidor(f.PrintDocument1))
                 f.FromTB.Text = "2026-01-01"
                 f.ProdnrTB.Text = "AB"
                 Tangent(f.ProdnrTB, Keys.Enter)
@@ -113,6 +114,8 @@ Public Class RegisterTests
                 t.Rows.Add()
                 f.Spara.PerformClick()
                 Assert.Equal({-3.0}, Sql("NMny", "SELECT Antal FROM lagerlogg WHERE Prodnr = 'AB13'").Cast(Of Double))
+                t.Rows.Add(KlientID, gettimestamp(), "AB15", "UT2", "2026-05-01")
+                Assert.Single(Hjalp.Sidor(f.PrintDocument1))
             End Sub)
     End Sub
 
