@@ -51,8 +51,8 @@ Public Class OmtappningsOrderF
         Dim connstring As String = "DSN=" & odbcsourcer & "; Database=Recept;Uid=v2000;Pwd=" & odbclosen
         cn = New Odbc.OdbcConnection(connstring)
         cn.Open()
-        ' DISTINCT applies to all three columns. A receptnr whose rows differ in name or status is
-        ' therefore added to the list more than once.
+        ' DISTINCT applies to all three columns, so a receptnr whose rows differ in name or status
+        ' comes more than once. The loop adds each code once.
         SQLstring = "SELECT distinct receptnr, receptnamn, status FROM recept"
         SQLstring = SQLstring & " order by receptnr"
         Dim cm As OdbcCommand = New OdbcCommand(SQLstring, cn)
@@ -65,7 +65,7 @@ Public Class OmtappningsOrderF
             Do While reader.Read()
                 kod = nullhantering(reader("receptnr"), "S")
                 namn = nullhantering(reader("receptnamn"), "S")
-                ReceptkodCB.Items.Add(kod)
+                If Not ReceptkodCB.Items.Contains(kod) Then ReceptkodCB.Items.Add(kod)
             Loop
         End If
         cn.Close()
@@ -98,6 +98,7 @@ Public Class OmtappningsOrderF
         ' file is missing, and then nothing is printed.
         Dim myImage As Image = Image.FromFile(sokvag & "NMlogo.jpg")
         e.Graphics.DrawImage(myImage, 40, 40)
+        myImage.Dispose()
         'sidhuvud
         startX = 40
         startY = 40
@@ -225,10 +226,10 @@ Public Class OmtappningsOrderF
         e.Graphics.DrawString("Antal: " & AntalTB.Text & " stycken ", LargeFontB, BlackFont, 40, 340)
         e.Graphics.DrawString("Utskriven och", OrdFontB, BlackFont, 520, 350)
         e.Graphics.DrawString("granskad av: __________", OrdFontB, BlackFont, 520, 370)
-        ' CDbl throws on an empty or non-numeric weight, so the page is not drawn. "###0.0##"
-        ' keeps one to three decimals: 3 prints "3.0", 12.5 prints "12.5" and 1.23456 prints
-        ' "1.235". The tolerance is printed exactly as typed.
-        e.Graphics.DrawString("Vikt: " & Format(CDbl(ViktTB.Text), "###0.0##") & " kg  +/-" & ToleransTB.Text & " gram", LargeFontB, BlackFont, 40, 400)
+        ' "###0.0##" keeps one to three decimals: 3 prints "3.0", 12.5 prints "12.5" and 1.23456
+        ' prints "1.235". An empty or non-numeric weight and the tolerance are printed exactly as
+        ' typed.
+        e.Graphics.DrawString("Vikt: " & If(IsNumeric(ViktTB.Text), Format(CDbl(ViktTB.Text), "###0.0##"), ViktTB.Text) & " kg  +/-" & ToleransTB.Text & " gram", LargeFontB, BlackFont, 40, 400)
         e.Graphics.DrawString("Omtappas av: __________", OrdFontB, BlackFont, 520, 460)
 
         startX = 40
@@ -438,6 +439,7 @@ Public Class OmtappningsOrderF
             RSIkod = nullhantering(reader("SIKod"), "S")
             i = i + 1
         Loop
+        reader.Close()
         rr = i - 2
         getrecept = returdata
 
@@ -499,6 +501,7 @@ Public Class OmtappningsOrderF
             SynonymTB.Text = nullhantering(reader("Synprodnr"), "S")
             cn.Close()
         End If
+        reader.Close()
         getsynonym = returdata
     End Function
 

@@ -42,6 +42,8 @@ Public Class RegisterTests
                 Assert.Equal(1, sidor.Count)
                 Assert.True(Visar(sidor(0), "Vikt: 2.5 kg  +/-50 gram", LargeFontB, 40, 400))
                 Assert.True(Visar(sidor(0), "Emballage: Hink 5 L", LargeFontB, 40, 464))
+                o.ViktTB.Text = ""
+                Assert.True(Visar(Hjalp.Sidor(o.PrintDocument1)(0), "Vikt:  kg  +/-50 gram", LargeFontB, 40, 400))
             End Sub)
     End Sub
 
