@@ -149,6 +149,7 @@ Public Class ExtraF
             mysqlData.ExecuteNonQuery()
         End While
         mysqlDB.Close()
+        SQLDB.Close()
 
         On Error Resume Next
     End Sub
@@ -213,6 +214,7 @@ Public Class ExtraF
             mysqlData.ExecuteNonQuery()
         End While
         mysqlDB.Close()
+        SQLDB.Close()
 
         On Error Resume Next
     End Sub
@@ -239,6 +241,8 @@ Public Class ExtraF
         Dim antal As Double, vnr As Integer, Exvikt As Double
         Dim lagertyp As String
         Dim datum As String
+        ' The row's text field. Declared here, so it is not written into the form's caption.
+        Dim text As String
         mysqlDB.Open()
         SQLDB.Open()
         MysQLr = "select * FROM satsarktillf"
@@ -325,6 +329,7 @@ Public Class ExtraF
             MyCommand.ExecuteNonQuery()
         End While
         mysqlDB.Close()
+        SQLDB.Close()
     End Sub
 
 End Class

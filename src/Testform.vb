@@ -37,6 +37,11 @@ Public Class Testform
 
         e.Graphics.DrawString("Small font Bold", printFontSmallBold, newBrush, 200, 150)
         e.Graphics.DrawString("Small font Regular", printFontSmall, newBrush, 200, 200)
+        newBrush.Dispose()
+        printFontSmallBold.Dispose()
+        printFontSmall.Dispose()
+        printFont.Dispose()
+        printFont2.Dispose()
     End Sub
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
