@@ -546,6 +546,7 @@ End Sub
                 ll = ll + 1
             End While
         End If
+        reader.Close()
 
     End Function
 
