@@ -85,11 +85,10 @@ Public Class OmtappningsOrderF
 
         Dim startX As Integer
         Dim startY As Integer
-        ' In every box below, Height is the horizontal length and Width the vertical one. For
-        ' example, startX 40, startY 40, Height 740 and Width 150 give corners (40,40) and
-        ' (780,190). Each box is drawn as four separate lines.
-        Dim Width As Integer
-        Dim Height As Integer
+        ' Each box below is drawn as four lines from its corner (startX, startY), bredd wide and
+        ' hojd high.
+        Dim hojd As Integer
+        Dim bredd As Integer
 
         Dim FrPoint As Point
         Dim ToPoint As Point
@@ -102,24 +101,24 @@ Public Class OmtappningsOrderF
         'sidhuvud
         startX = 40
         startY = 40
-        Width = 150
-        Height = 740
+        hojd = 150
+        bredd = 740
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
         radavst = 70
         e.Graphics.DrawString("EXEMPEL KEMI", XLargeFontB, BlackFont, 96, radavst)
@@ -130,68 +129,68 @@ Public Class OmtappningsOrderF
 
         startX = 230
         startY = 124
-        Width = 56
-        Height = 410
+        hojd = 56
+        bredd = 410
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         startX = 390
         startY = 68
-        Width = 36
-        Height = 240
+        hojd = 36
+        bredd = 240
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         startX = 659
         startY = 68
-        Width = 26
-        Height = 60
+        hojd = 26
+        bredd = 60
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
 
@@ -202,24 +201,24 @@ Public Class OmtappningsOrderF
 
         startX = 500
         startY = 334
-        Width = 180
-        Height = 250
+        hojd = 180
+        bredd = 250
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
 
@@ -235,24 +234,24 @@ Public Class OmtappningsOrderF
         startX = 40
         startY = 434
 
-        Width = 30
-        Height = 30
+        hojd = 30
+        bredd = 30
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         e.Graphics.DrawString("Specialvikt", LargeFontB, BlackFont, 76, 434)
@@ -266,24 +265,24 @@ Public Class OmtappningsOrderF
         startX = 40
         startY = 570
 
-        Width = 30
-        Height = 30
+        hojd = 30
+        bredd = 30
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         ' This hardener line is printed whether or not EjStandardCB is checked. The checkbox only
@@ -322,24 +321,24 @@ Public Class OmtappningsOrderF
         startX = 38
         startY = 930
 
-        Width = 120
-        Height = 742
+        hojd = 120
+        bredd = 742
 
         FrPoint = New Point(startX, startY)
-        ToPoint = New Point(startX + Height, startY)
+        ToPoint = New Point(startX + bredd, startY)
 
         e.Graphics.DrawLine(blackPen, FrPoint, ToPoint)
 
-        Point1 = New Point(startX, startY + Width)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX, startY + hojd)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         Point1 = New Point(startX, startY)
-        Point2 = New Point(startX, startY + Width)
+        Point2 = New Point(startX, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
-        Point1 = New Point(startX + Height, startY)
-        Point2 = New Point(startX + Height, startY + Width)
+        Point1 = New Point(startX + bredd, startY)
+        Point2 = New Point(startX + bredd, startY + hojd)
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
         e.Graphics.DrawString("SLUTKONTROLL:", LargeFontB, BlackFont, 400, 1080)
