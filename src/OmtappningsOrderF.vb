@@ -59,8 +59,8 @@ Public Class OmtappningsOrderF
         ' CloseConnection ties the connection to the reader. Here the connection is closed
         ' explicitly after the loop.
         Dim reader As OdbcDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
-        ' HasRows is compared with 0, which matches False. An empty result leaves the list empty.
-        If reader.HasRows = 0 Then
+        ' An empty result leaves the list empty.
+        If reader.HasRows = False Then
         Else
             Do While reader.Read()
                 kod = nullhantering(reader("receptnr"), "S")
@@ -467,7 +467,7 @@ Public Class OmtappningsOrderF
         SQLstring = SQLstring & " order by prodnamn"
         Dim cm As OdbcCommand = New OdbcCommand(SQLstring, cn)
         Dim reader As OdbcDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
-        If reader.HasRows = 0 Then
+        If reader.HasRows = False Then
         Else
             Do While reader.Read()
                 FrEmballageCB.Items.Add(nullhantering(reader("Prodnamn"), "S"))
