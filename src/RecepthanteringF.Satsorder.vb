@@ -147,66 +147,66 @@ Partial Public Class RecepthanteringF
 
         'määr ripar stora rutorna 
         Yaxis = 120
-        Dim Y As New Point()
-        Dim X As New Point()
+        Dim p1 As New Point()
+        Dim p2 As New Point()
 
         ' Draws 32 rules 30 apart from y 120, the last at 1050, and Yaxis ends at 1080. The lines
         ' below rely on that: Yaxis - 30 = 1050 is the frame bottom, Yaxis - 300 = 780 ends the
         ' ingredient columns, and Yaxis - 240 = 840.
         For l = 1 To 32
 
-            Y = New Point(40, Yaxis)
-            X = New Point(780, Yaxis)
-            e.Graphics.DrawLine(blackPen, Y, X)
+            p1 = New Point(40, Yaxis)
+            p2 = New Point(780, Yaxis)
+            e.Graphics.DrawLine(blackPen, p1, p2)
             '**********************************************************************************************************************
             Yaxis = Yaxis + 30
         Next
-        Y = New Point(40, 120)
-        X = New Point(40, Yaxis - 30)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(40, 120)
+        p2 = New Point(40, Yaxis - 30)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(780, 120)
-        X = New Point(780, Yaxis - 30)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(780, 120)
+        p2 = New Point(780, Yaxis - 30)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(105, 150)
-        X = New Point(105, Yaxis - 300)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(105, 150)
+        p2 = New Point(105, Yaxis - 300)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(170, 150)
-        X = New Point(170, Yaxis - 300)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(170, 150)
+        p2 = New Point(170, Yaxis - 300)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
 
-        Y = New Point(240, 120)
-        X = New Point(240, Yaxis - 240)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(240, 120)
+        p2 = New Point(240, Yaxis - 240)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(590, 120)
-        X = New Point(590, 150)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(590, 120)
+        p2 = New Point(590, 150)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
 
         ' Drawn 3 below the rules at 780 and 840, at 783 and 843, giving double lines there.
-        Y = New Point(40, Yaxis - 300 + 3)
-        X = New Point(780, Yaxis - 300 + 3)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(40, Yaxis - 300 + 3)
+        p2 = New Point(780, Yaxis - 300 + 3)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(40, Yaxis - 240 + 3)
-        X = New Point(780, Yaxis - 240 + 3)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(40, Yaxis - 240 + 3)
+        p2 = New Point(780, Yaxis - 240 + 3)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(240, 840)
-        X = New Point(240, 990)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(240, 840)
+        p2 = New Point(240, 990)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(600, 840)
-        X = New Point(600, 990)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(600, 840)
+        p2 = New Point(600, 990)
+        e.Graphics.DrawLine(blackPen, p1, p2)
 
-        Y = New Point(690, 900)
-        X = New Point(690, 990)
-        e.Graphics.DrawLine(blackPen, Y, X)
+        p1 = New Point(690, 900)
+        p2 = New Point(690, 990)
+        e.Graphics.DrawLine(blackPen, p1, p2)
         '****************************************************************************************************************************************
         'Printar ut ingredienserna
 
