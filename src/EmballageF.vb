@@ -165,30 +165,30 @@ Public Class EmballageF
         strConnection = "DSN=" + odbcsourcer + "; Database=" + receptdatabas + ";Uid=v2000;Pwd=" + odbclosen
         sqlConnection1 = New OdbcConnection(strConnection)
         sqlConnection1.Open()
-        Dim bfw As String = ""
-        Dim bfw2 As String = ""
+        Dim kolumnnamn As String = ""
+        Dim kolumnvarden As String = ""
 
         strSelect = "INSERT INTO produktemb "
 
-        bfw += "mytimestamp,"
+        kolumnnamn += "mytimestamp,"
         ' Vikt and Tolerans start at 0. The user edits them in the grid and saves them with Spara.
-        bfw2 += "'" + gettimestamp() + "',"
+        kolumnvarden += "'" + gettimestamp() + "',"
 
-        bfw += "Receptnr,"
-        bfw2 += "?,"
+        kolumnnamn += "Receptnr,"
+        kolumnvarden += "?,"
 
-        bfw += "Emballage,"
-        bfw2 += "?,"
+        kolumnnamn += "Emballage,"
+        kolumnvarden += "?,"
 
-        bfw += "Vikt,"
-        bfw2 += "0,"
+        kolumnnamn += "Vikt,"
+        kolumnvarden += "0,"
 
-        bfw += "Tolerans "
-        bfw2 += "0 "
+        kolumnnamn += "Tolerans "
+        kolumnvarden += "0 "
 
         ' ODBC parameters are matched by position, not by name. The two AddWithValue calls below
         ' must stay in the same order as the two ? marks: Receptnr first, then Emballage.
-        strSelect += "(" + bfw + ") VALUES (" + bfw2 + ");"
+        strSelect += "(" + kolumnnamn + ") VALUES (" + kolumnvarden + ");"
         cmd = New OdbcCommand(strSelect, sqlConnection1)
         cmd.Parameters.AddWithValue("Receptnr", ReceptnrTB.Text)
         cmd.Parameters.AddWithValue("Emballage", FrEmballageCB.Text)

@@ -60,7 +60,7 @@ Public Class ExtraF
         ' With CloseConnection, closing the reader also closes mysqlDB.
         Dim MySqlRec As OdbcDataReader = mysqlCmd.ExecuteReader(CommandBehavior.CloseConnection)
 
-        Dim lant, lev As String
+        Dim kolumnnamn, kolumnvarden As String
         Dim vnr As Integer
         Dim lagertyp As String
         vnr = 0
@@ -89,52 +89,52 @@ Public Class ExtraF
             status = nullhantering(MySqlRec.Item("status"), "S")
             sikod = nullhantering(MySqlRec.Item("sikod"), "S")
 
-            lant = ""
-            lev = ""
+            kolumnnamn = ""
+            kolumnvarden = ""
             MysQLr = "INSERT INTO  recept "
-            lant = lant & "MytimeStamp,"
+            kolumnnamn = kolumnnamn & "MytimeStamp,"
             ' gettimestamp is called once per row, so rows copied in one run do not share one
             ' timestamp value.
-            lev = lev + "'" + gettimestamp() + "',"
-            lant = lant & "receptnr,"
-            lev = lev & "?,"
-            lant = lant & "receptnamn,"
-            lev = lev & "?,"
+            kolumnvarden = kolumnvarden + "'" + gettimestamp() + "',"
+            kolumnnamn = kolumnnamn & "receptnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "receptnamn,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "ordning,"
+            kolumnnamn = kolumnnamn & "ordning,"
             ' Numeric columns are written straight into the SQL text instead of as "?", so they
             ' get no parameter and do not count in the positional order.
-            lev = lev & ordning & ","
+            kolumnvarden = kolumnvarden & ordning & ","
 
-            lant = lant & "fargkod,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "fargkod,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "prodnr,"
-            lev = lev & "?,"
-            lant = lant & "prodnamn,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "prodnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "prodnamn,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "vikt,"
-            lev = lev + " " + kommatillpunkt(vikt) + ","
-            lant = lant & "Version,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "vikt,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(vikt) + ","
+            kolumnnamn = kolumnnamn & "Version,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "stvikt1,"
-            lev = lev + " " + kommatillpunkt(tank) + ","
-            lant = lant & "lagertyp,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "stvikt1,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(tank) + ","
+            kolumnnamn = kolumnnamn & "lagertyp,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "status,"
-            lev = lev & "?,"
-            lant = lant & "sikod,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "status,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "sikod,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "extratext"
-            lev = lev & "?"
+            kolumnnamn = kolumnnamn & "extratext"
+            kolumnvarden = kolumnvarden & "?"
 
-            SQLr = MysQLr & "(" & lant & ") VALUES (" & lev & ");"
+            SQLr = MysQLr & "(" & kolumnnamn & ") VALUES (" & kolumnvarden & ");"
             ' ODBC binds "?" markers by position, not by name, so the AddWithValue calls must
-            ' follow the order of the "?" markers in lev. The parameter names are ignored.
+            ' follow the order of the "?" markers in kolumnvarden. The parameter names are ignored.
             mysqlData = New OdbcCommand(SQLr, SQLDB)
             mysqlData.Parameters.AddWithValue("@receptnr", receptnr)
             mysqlData.Parameters.AddWithValue("@receptnamn", receptnamn)
@@ -180,7 +180,7 @@ Public Class ExtraF
 
         Dim MySqlRec As OdbcDataReader = mysqlCmd.ExecuteReader(CommandBehavior.CloseConnection)
 
-        Dim lant, lev As String
+        Dim kolumnnamn, kolumnvarden As String
         Dim vnr As Integer
         vnr = 0
         While MySqlRec.Read()
@@ -193,21 +193,21 @@ Public Class ExtraF
             tolerans = nullhantering(MySqlRec.Item("tolerans"), "T")
             emb = nullhantering(MySqlRec.Item("emb"), "S")
 
-            lant = ""
-            lev = ""
+            kolumnnamn = ""
+            kolumnvarden = ""
             MysQLr = "INSERT INTO  produktemb "
-            lant = lant & "MytimeStamp,"
-            lev = lev + "'" + gettimestamp() + "',"
-            lant = lant & "receptnr,"
-            lev = lev & "?,"
-            lant = lant & "vikt,"
-            lev = lev + " " + kommatillpunkt(vikt) + ","
-            lant = lant & "tolerans,"
-            lev = lev + " " + kommatillpunkt(tolerans) + ","
-            lant = lant & "Emballage"
-            lev = lev & "?"
+            kolumnnamn = kolumnnamn & "MytimeStamp,"
+            kolumnvarden = kolumnvarden + "'" + gettimestamp() + "',"
+            kolumnnamn = kolumnnamn & "receptnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "vikt,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(vikt) + ","
+            kolumnnamn = kolumnnamn & "tolerans,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(tolerans) + ","
+            kolumnnamn = kolumnnamn & "Emballage"
+            kolumnvarden = kolumnvarden & "?"
 
-            SQLr = MysQLr & "(" & lant & ") VALUES (" & lev & ");"
+            SQLr = MysQLr & "(" & kolumnnamn & ") VALUES (" & kolumnvarden & ");"
             mysqlData = New OdbcCommand(SQLr, SQLDB)
             mysqlData.Parameters.AddWithValue("@receptnr", receptnr)
             mysqlData.Parameters.AddWithValue("@emb", emb)
@@ -253,7 +253,7 @@ Public Class ExtraF
 
         vnr = 0
 
-        Dim lant, lev As String
+        Dim kolumnnamn, kolumnvarden As String
 
         While MysqlRec.Read()
 
@@ -278,44 +278,44 @@ Public Class ExtraF
             lagertyp = nullhantering(MysqlRec.Item("lagertyp"), "S")
             fargkod = nullhantering(MysqlRec.Item("fargkod"), "S")
 
-            lant = ""
-            lev = ""
+            kolumnnamn = ""
+            kolumnvarden = ""
             SQLr = "INSERT INTO  satsark "
-            lant = lant & "MytimeStamp,"
-            lev = lev + "'" + gettimestamp() + "',"
+            kolumnnamn = kolumnnamn & "MytimeStamp,"
+            kolumnvarden = kolumnvarden + "'" + gettimestamp() + "',"
 
-            lant = lant & "satsnr,"
-            lev = lev & "?,"
-            lant = lant & "ordning,"
-            lev = lev & ordning & ","
-            lant = lant & "receptnr,"
-            lev = lev & "?,"
-            lant = lant & "receptnamn,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "satsnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "ordning,"
+            kolumnvarden = kolumnvarden & ordning & ","
+            kolumnnamn = kolumnnamn & "receptnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "receptnamn,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "prodnr,"
-            lev = lev & "?,"
-            lant = lant & "prodnamn,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "prodnr,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "prodnamn,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "vikt,"
-            lev = lev + " " + kommatillpunkt(antal) + ","
-            lant = lant & "datum,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "vikt,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(antal) + ","
+            kolumnnamn = kolumnnamn & "datum,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "Exvikt,"
-            lev = lev + " " + kommatillpunkt(Exvikt) + ","
+            kolumnnamn = kolumnnamn & "Exvikt,"
+            kolumnvarden = kolumnvarden + " " + kommatillpunkt(Exvikt) + ","
 
-            lant = lant & "Text,"
-            lev = lev & "?,"
+            kolumnnamn = kolumnnamn & "Text,"
+            kolumnvarden = kolumnvarden & "?,"
 
-            lant = lant & "lagertyp,"
-            lev = lev & "?,"
-            lant = lant & "fargkod"
-            lev = lev & "? "
+            kolumnnamn = kolumnnamn & "lagertyp,"
+            kolumnvarden = kolumnvarden & "?,"
+            kolumnnamn = kolumnnamn & "fargkod"
+            kolumnvarden = kolumnvarden & "? "
 
-            SQLr = SQLr & "(" & lant & ") VALUES (" & lev & ");"
-            ' The nine "?" markers in lev match the nine parameters below, in the same order.
+            SQLr = SQLr & "(" & kolumnnamn & ") VALUES (" & kolumnvarden & ");"
+            ' The nine "?" markers in kolumnvarden match the nine parameters below, in the same order.
             MyCommand = New OdbcCommand(SQLr, SQLDB)
             MyCommand.Parameters.AddWithValue("@satsnr", satsnr)
             MyCommand.Parameters.AddWithValue("@receptnr", receptnr)

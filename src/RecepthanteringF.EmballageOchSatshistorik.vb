@@ -506,34 +506,34 @@ Partial Public Class RecepthanteringF
     Public Function TillLagerLogg(ByVal Artiknr As String, ByVal TransID As String, ByVal Antal As Double, ByVal Datu As String)
         TillLagerLogg = "Ja"
 
-        Dim forlag, sqlstr1, fname1, fname2 As String
+        Dim forlag, sqlstr1, kolumnnamn, kolumnvarden As String
 
 
         forlag = "DSN=" & odbcsourcer & "; Database=" & databasnamn & ";Uid=v2000;Pwd=" & odbclosen
         Dim datorlagcon As New System.Data.Odbc.OdbcConnection(forlag)
         datorlagcon.Open()
 
-        fname1 = ""
-        fname2 = ""
+        kolumnnamn = ""
+        kolumnvarden = ""
         sqlstr1 = "INSERT INTO LagerLogg "
-        fname1 = fname1 + "clientid,"
-        fname2 = fname2 + "?,"
-        fname1 = fname1 + "MyTimeStamp,"
-        fname2 = fname2 + "?,"
-        fname1 = fname1 + "Datum,"
-        fname2 = fname2 + "?,"
-        fname1 = fname1 + "Id,"
-        fname2 = fname2 + "?,"
-        fname1 = fname1 + "Prodnr,"
-        fname2 = fname2 + "?,"
-        fname1 = fname1 + "Antal"
+        kolumnnamn = kolumnnamn + "clientid,"
+        kolumnvarden = kolumnvarden + "?,"
+        kolumnnamn = kolumnnamn + "MyTimeStamp,"
+        kolumnvarden = kolumnvarden + "?,"
+        kolumnnamn = kolumnnamn + "Datum,"
+        kolumnvarden = kolumnvarden + "?,"
+        kolumnnamn = kolumnnamn + "Id,"
+        kolumnvarden = kolumnvarden + "?,"
+        kolumnnamn = kolumnnamn + "Prodnr,"
+        kolumnvarden = kolumnvarden + "?,"
+        kolumnnamn = kolumnnamn + "Antal"
         ' Antal is the sixth value and has no placeholder. Its kommatillpunkt text is placed
         ' straight into the SQL, so adding a parameter here would shift the binding order.
-        fname2 = fname2 + "" + kommatillpunkt(Antal) + ""
-        sqlstr1 = sqlstr1 + "(" + fname1 + ") " + "VALUES (" + fname2 + ");"
+        kolumnvarden = kolumnvarden + "" + kommatillpunkt(Antal) + ""
+        sqlstr1 = sqlstr1 + "(" + kolumnnamn + ") " + "VALUES (" + kolumnvarden + ");"
 
         ' ODBC binds "?" markers by position and ignores the names, so the five AddWithValue calls
-        ' must stay in the same order as clientid, MyTimeStamp, Datum, Id, Prodnr in fname1.
+        ' must stay in the same order as clientid, MyTimeStamp, Datum, Id, Prodnr in kolumnnamn.
         Dim sqlcmd1 As New System.Data.Odbc.OdbcCommand(sqlstr1, datorlagcon)
         sqlcmd1.Parameters.AddWithValue("@clientid", KlientID)
         sqlcmd1.Parameters.AddWithValue("@MyTimeStamp", gettimestamp())
