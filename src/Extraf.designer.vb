@@ -35,7 +35,7 @@ Partial Class ExtraF
         Me.Button3 = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Button1 = New System.Windows.Forms.Button()
-        Me.TimestampB = New System.Windows.Forms.Button()
+        Me.SatsarkivB = New System.Windows.Forms.Button()
         Me.Ver.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -174,23 +174,23 @@ Partial Class ExtraF
         Me.Button1.Text = "Bearbeta emballagereg"
         Me.Button1.UseVisualStyleBackColor = True
         '
-        'TimestampB
+        'SatsarkivB
         '
-        Me.TimestampB.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TimestampB.ForeColor = System.Drawing.Color.Maroon
-        Me.TimestampB.Location = New System.Drawing.Point(284, 347)
-        Me.TimestampB.Name = "TimestampB"
-        Me.TimestampB.Size = New System.Drawing.Size(151, 25)
-        Me.TimestampB.TabIndex = 273
-        Me.TimestampB.Text = "Satsarkiv"
-        Me.TimestampB.UseVisualStyleBackColor = True
+        Me.SatsarkivB.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SatsarkivB.ForeColor = System.Drawing.Color.Maroon
+        Me.SatsarkivB.Location = New System.Drawing.Point(284, 347)
+        Me.SatsarkivB.Name = "SatsarkivB"
+        Me.SatsarkivB.Size = New System.Drawing.Size(151, 25)
+        Me.SatsarkivB.TabIndex = 273
+        Me.SatsarkivB.Text = "Satsarkiv"
+        Me.SatsarkivB.UseVisualStyleBackColor = True
         '
         'ExtraF
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(727, 543)
-        Me.Controls.Add(Me.TimestampB)
+        Me.Controls.Add(Me.SatsarkivB)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.Label3)
@@ -218,5 +218,5 @@ Partial Class ExtraF
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents TimestampB As System.Windows.Forms.Button
+    Friend WithEvents SatsarkivB As System.Windows.Forms.Button
 End Class

@@ -223,7 +223,7 @@ Public Class ExtraF
     ''' Copies satsarktillf into satsark, ordered by satsnr and ordning. This routine uses Label3 as
     ''' its counter, the same label Button3_Click uses.
     ''' </summary>
-    Private Sub TimestampB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimestampB.Click
+    Private Sub TimestampB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SatsarkivB.Click
         Dim connectionStringS As String
         Dim MysQLr As String
         Dim mysqlDB As OdbcConnection

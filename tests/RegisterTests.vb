@@ -131,7 +131,7 @@ Public Class RegisterTests
                 f.Show()
                 f.Button3.PerformClick()
                 f.Button1.PerformClick()
-                f.TimestampB.PerformClick()
+                f.SatsarkivB.PerformClick()
                 Assert.Equal({4.5, 5.5}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R7' ORDER BY Ordning").Cast(Of Double))
                 Assert.Equal({"Fat"}, Sql("Recept", "SELECT Emballage FROM produktemb WHERE Receptnr = 'R7'").Cast(Of String))
                 Assert.Equal({45.0}, Sql("Recept", "SELECT Vikt FROM satsark WHERE Satsnr = '77'").Cast(Of Double))
