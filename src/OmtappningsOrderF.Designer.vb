@@ -39,7 +39,7 @@ Partial Class OmtappningsOrderF
         Me.UtskriftB = New System.Windows.Forms.Button()
         Me.AvslutaK = New System.Windows.Forms.Button()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.ReceptnamnTB = New System.Windows.Forms.Label()
+        Me.ReceptnamnL = New System.Windows.Forms.Label()
         Me.FrEmballageCB = New System.Windows.Forms.ComboBox()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -235,15 +235,15 @@ Partial Class OmtappningsOrderF
         Me.Label2.TabIndex = 376
         Me.Label2.Text = "Namn"
         '
-        'ReceptnamnTB
+        'ReceptnamnL
         '
-        Me.ReceptnamnTB.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.ReceptnamnTB.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ReceptnamnTB.Location = New System.Drawing.Point(94, 104)
-        Me.ReceptnamnTB.Name = "ReceptnamnTB"
-        Me.ReceptnamnTB.Size = New System.Drawing.Size(274, 20)
-        Me.ReceptnamnTB.TabIndex = 377
-        Me.ReceptnamnTB.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ReceptnamnL.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.ReceptnamnL.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ReceptnamnL.Location = New System.Drawing.Point(94, 104)
+        Me.ReceptnamnL.Name = "ReceptnamnL"
+        Me.ReceptnamnL.Size = New System.Drawing.Size(274, 20)
+        Me.ReceptnamnL.TabIndex = 377
+        Me.ReceptnamnL.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'FrEmballageCB
         '
@@ -532,7 +532,7 @@ Partial Class OmtappningsOrderF
         Me.Controls.Add(Me.ViktTB)
         Me.Controls.Add(Me.FrEmballageCB)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.ReceptnamnTB)
+        Me.Controls.Add(Me.ReceptnamnL)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.FG1CB)
         Me.Controls.Add(Me.UtskriftB)
@@ -571,7 +571,7 @@ Partial Class OmtappningsOrderF
     Friend WithEvents UtskriftB As System.Windows.Forms.Button
     Friend WithEvents AvslutaK As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents ReceptnamnTB As System.Windows.Forms.Label
+    Friend WithEvents ReceptnamnL As System.Windows.Forms.Label
     Friend WithEvents FrEmballageCB As System.Windows.Forms.ComboBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

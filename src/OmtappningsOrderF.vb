@@ -194,7 +194,7 @@ Public Class OmtappningsOrderF
         e.Graphics.DrawLine(blackPen, Point1, Point2)
 
 
-        e.Graphics.DrawString(ReceptnamnTB.Text, LargeFontB, BlackFont, 40, 220)
+        e.Graphics.DrawString(ReceptnamnL.Text, LargeFontB, BlackFont, 40, 220)
         e.Graphics.DrawString("Produktnamn + nummer", OrdFontB, BlackFont, 40, 244)
         e.Graphics.DrawString("Omtappas från: " & Synnamnl.Text & " i " & FrEmballageCB.Text, LargeFontB, BlackFont, 40, 280)
         e.Graphics.DrawString("Produktnamn + nummer", OrdFontB, BlackFont, 40, 304)
@@ -383,7 +383,7 @@ Public Class OmtappningsOrderF
         recept = ReceptkodCB.SelectedItem
         Rreceptnr = ReceptkodCB.Text
         getrecept(Rreceptnr)
-        ReceptnamnTB.Text = Rreceptnamn
+        ReceptnamnL.Text = Rreceptnamn
         ReceptkodCB.Text = Rreceptnr
         getsynonym(Rreceptnr)
 

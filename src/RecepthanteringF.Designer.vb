@@ -31,7 +31,7 @@ Partial Class RecepthanteringF
         Me.Label4 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.ReceptkodCB = New System.Windows.Forms.ComboBox()
-        Me.ReceptViktTB = New System.Windows.Forms.Label()
+        Me.ReceptViktL = New System.Windows.Forms.Label()
         Me.FargkodCB = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Recept100B = New System.Windows.Forms.Button()
@@ -82,7 +82,7 @@ Partial Class RecepthanteringF
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label6 = New System.Windows.Forms.Label()
         Me.AnmarkningLL = New System.Windows.Forms.Label()
-        Me.AnmarkningL = New System.Windows.Forms.TextBox()
+        Me.AnmarkningTB = New System.Windows.Forms.TextBox()
         Me.RaderaSatsB = New System.Windows.Forms.Button()
         Me.ProdnrL = New System.Windows.Forms.Label()
         Me.ProdnrTB = New System.Windows.Forms.TextBox()
@@ -326,15 +326,15 @@ Partial Class RecepthanteringF
         Me.ReceptkodCB.Size = New System.Drawing.Size(513, 21)
         Me.ReceptkodCB.TabIndex = 1
         '
-        'ReceptViktTB
+        'ReceptViktL
         '
-        Me.ReceptViktTB.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.ReceptViktTB.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ReceptViktTB.Location = New System.Drawing.Point(547, 458)
-        Me.ReceptViktTB.Name = "ReceptViktTB"
-        Me.ReceptViktTB.Size = New System.Drawing.Size(77, 20)
-        Me.ReceptViktTB.TabIndex = 331
-        Me.ReceptViktTB.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ReceptViktL.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.ReceptViktL.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ReceptViktL.Location = New System.Drawing.Point(547, 458)
+        Me.ReceptViktL.Name = "ReceptViktL"
+        Me.ReceptViktL.Size = New System.Drawing.Size(77, 20)
+        Me.ReceptViktL.TabIndex = 331
+        Me.ReceptViktL.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'FargkodCB
         '
@@ -816,13 +816,13 @@ Partial Class RecepthanteringF
         Me.AnmarkningLL.TabIndex = 407
         Me.AnmarkningLL.Text = "Anmärkning"
         '
-        'AnmarkningL
+        'AnmarkningTB
         '
-        Me.AnmarkningL.Location = New System.Drawing.Point(667, 226)
-        Me.AnmarkningL.Multiline = True
-        Me.AnmarkningL.Name = "AnmarkningL"
-        Me.AnmarkningL.Size = New System.Drawing.Size(293, 105)
-        Me.AnmarkningL.TabIndex = 409
+        Me.AnmarkningTB.Location = New System.Drawing.Point(667, 226)
+        Me.AnmarkningTB.Multiline = True
+        Me.AnmarkningTB.Name = "AnmarkningTB"
+        Me.AnmarkningTB.Size = New System.Drawing.Size(293, 105)
+        Me.AnmarkningTB.TabIndex = 409
         '
         'RaderaSatsB
         '
@@ -898,7 +898,7 @@ Partial Class RecepthanteringF
         Me.Controls.Add(Me.ProdnrL)
         Me.Controls.Add(Me.ProdnrTB)
         Me.Controls.Add(Me.RaderaSatsB)
-        Me.Controls.Add(Me.AnmarkningL)
+        Me.Controls.Add(Me.AnmarkningTB)
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.SatsinfoGB)
         Me.Controls.Add(Me.StatusCB)
@@ -925,7 +925,7 @@ Partial Class RecepthanteringF
         Me.Controls.Add(Me.Recept100B)
         Me.Controls.Add(Me.FargkodCB)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.ReceptViktTB)
+        Me.Controls.Add(Me.ReceptViktL)
         Me.Controls.Add(Me.ReceptkodCB)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.ReceptnamnTB)

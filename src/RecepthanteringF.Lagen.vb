@@ -207,7 +207,7 @@ Partial Public Class RecepthanteringF
         OnskSatsviktL.Visible = False
         SatsviktL.Visible = False
         SatsviktLL.Visible = False
-        AnmarkningL.Visible = True
+        AnmarkningTB.Visible = True
         AnmarkningLL.Visible = True
         Label6.Visible = True
         SatsinfoGB.Visible = False
@@ -235,7 +235,7 @@ Partial Public Class RecepthanteringF
             SatsviktL.Visible = True
             SatsviktLL.Visible = True
             AnmarkningLL.Visible = False
-            AnmarkningL.Visible = False
+            AnmarkningTB.Visible = False
             Spara.Visible = True
             Label6.Visible = True
             SatsinfoGB.Visible = False
@@ -266,7 +266,7 @@ Partial Public Class RecepthanteringF
             SatsviktL.Visible = True
             SatsviktLL.Visible = True
             AnmarkningLL.Visible = False
-            AnmarkningL.Visible = False
+            AnmarkningTB.Visible = False
             Spara.Visible = True
             Label6.Visible = True
             SatsinfoGB.Visible = False

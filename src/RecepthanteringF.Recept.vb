@@ -80,7 +80,7 @@ Partial Public Class RecepthanteringF
             reviktsumma += DataGridView1.Rows(i).Cells(4).Value
             revikttotalsumma += DataGridView1.Rows(i).Cells(5).Value
         Next
-        ReceptViktTB.Text = Format(reviktsumma, "####.000")
+        ReceptViktL.Text = Format(reviktsumma, "####.000")
         SatsviktLL.Text = Format(revikttotalsumma + nullhantering(ExtraMangdTB.Text, "T"), "####.000")  'visar satsvikten i receptregistratorn
     End Sub
 
@@ -216,7 +216,7 @@ Partial Public Class RecepthanteringF
             Newsatsvikt = Newsatsvikt - extramangdoverlapp
         End If
 
-        Currentsatsvikt = nullhantering(ReceptViktTB.Text, "T")
+        Currentsatsvikt = nullhantering(ReceptViktL.Text, "T")
 
         For i As Integer = 0 To rr
             DataGridView1.Rows(i).Cells(5).Value = DataGridView1.Rows(i).Cells(4).Value * (Newsatsvikt / Currentsatsvikt)
@@ -302,7 +302,7 @@ Partial Public Class RecepthanteringF
     Private Sub OmrakningSpecial()
         Dim satsvikt, satsatningbefintlig, currentviktbefint, currentvikt As Double
 
-        satsvikt = CDbl(ReceptViktTB.Text)
+        satsvikt = CDbl(ReceptViktL.Text)
         satsatningbefintlig = nullhantering(DataGridView1.Rows(r - 1).Cells(6).Value, "T")
         currentviktbefint = nullhantering(DataGridView1.Rows(r - 1).Cells(4).Value, "T")
 
@@ -332,7 +332,7 @@ Partial Public Class RecepthanteringF
         Else
             makegrid("Sats")
         End If
-        AnmarkningL.Text = ""
+        AnmarkningTB.Text = ""
         embalagraknare = 0
         ' This is reset to 0 rather than empty because SummeringRecept adds it to the batch total.
         ExtraMangdTB.Text = 0
@@ -340,7 +340,7 @@ Partial Public Class RecepthanteringF
         FargkodCB.Text = ""
         ReceptnamnTB.Text = ""
         RVersionL.Text = ""
-        ReceptViktTB.Text = ""
+        ReceptViktL.Text = ""
         SatsViktTB.Text = "0"
         SatsviktLL.Text = ""
         NastasatsnrL.Text = getnummer("Kolla", "Nästa satsnr")
@@ -389,7 +389,7 @@ Partial Public Class RecepthanteringF
         ' becomes 20. The original weights are not kept. With no recipe weight shown there is
         ' nothing to scale.
         Newsatsvikt = 100
-        Currentsatsvikt = nullhantering(ReceptViktTB.Text, "T")
+        Currentsatsvikt = nullhantering(ReceptViktL.Text, "T")
         If Currentsatsvikt = 0 Then Exit Sub
 
         For i As Integer = 0 To rr

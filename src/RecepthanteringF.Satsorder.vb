@@ -79,7 +79,7 @@ Partial Public Class RecepthanteringF
 
         e.Graphics.DrawString("Satsvikt: ", OrdFontB, BlackFont, 42, 788)
         If utsktyp = "Recept" Then
-            e.Graphics.DrawString(rightpad((ReceptViktTB.Text)), SmallFontB, BlackFont, 160, 788)
+            e.Graphics.DrawString(rightpad((ReceptViktL.Text)), SmallFontB, BlackFont, 160, 788)
         Else
             e.Graphics.DrawString(rightpad((SatsviktLL.Text)), SmallFontB, BlackFont, 160, 788)
         End If
@@ -328,7 +328,7 @@ End Sub
         ' Spara is enabled here only when the remark is confirmed with OK. Cancel, or a remark of
         ' one character or less, leaves Spara.Enabled unchanged here.
         If Len(hamtaanmarkning(Rreceptnr)) > 1 Then
-            AnmarkningL.Text = hamtaanmarkning(Rreceptnr)
+            AnmarkningTB.Text = hamtaanmarkning(Rreceptnr)
 
             Dim message As String
             Dim caption As String

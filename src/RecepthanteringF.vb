@@ -39,7 +39,7 @@ Partial Public Class RecepthanteringF
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ReceptkodCB As System.Windows.Forms.ComboBox
-    Friend WithEvents ReceptViktTB As System.Windows.Forms.Label
+    Friend WithEvents ReceptViktL As System.Windows.Forms.Label
     Friend WithEvents FargkodCB As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Recept100B As System.Windows.Forms.Button
@@ -91,7 +91,7 @@ Partial Public Class RecepthanteringF
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents LagerLoggToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AnmarkningLL As System.Windows.Forms.Label
-    Friend WithEvents AnmarkningL As System.Windows.Forms.TextBox
+    Friend WithEvents AnmarkningTB As System.Windows.Forms.TextBox
     Friend WithEvents RaderaSatsB As System.Windows.Forms.Button
     Friend WithEvents ProdnrL As System.Windows.Forms.Label
     Friend WithEvents ProdnrTB As System.Windows.Forms.TextBox

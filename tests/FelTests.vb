@@ -28,7 +28,7 @@ Public Class FelTests
                 Sql("Recept", "DELETE FROM recept")
                 f.ReceptkodCB.SelectedIndex = 0
                 Assert.Null(f.DataGridView1(1, 0).Value)
-                Assert.Equal(".000", f.ReceptViktTB.Text)
+                Assert.Equal(".000", f.ReceptViktL.Text)
             End Sub)
     End Sub
 

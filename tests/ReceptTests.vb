@@ -28,7 +28,7 @@ Public Class ReceptTests
                 Assert.Equal({"P1", "Titandioxid", "5", "OBS"}, {g(1, 0).Value, g(2, 0).Value, CStr(g(8, 0).Value), g(0, 0).Value})
                 Assert.Equal({"P2", "Bindemedel", "7", ""}, {g(1, 1).Value, g(2, 1).Value, CStr(g(8, 1).Value), g(0, 1).Value})
                 Assert.Equal({"Tank", ""}, {g(7, 0).Value, g(7, 1).Value})
-                Assert.Equal({"Vit grund", "R1", "Rör väl", "50.000"}, {f.ReceptnamnTB.Text, f.RKodTB.Text, f.AnmarkningL.Text, f.ReceptViktTB.Text})
+                Assert.Equal({"Vit grund", "R1", "Rör väl", "50.000"}, {f.ReceptnamnTB.Text, f.RKodTB.Text, f.AnmarkningTB.Text, f.ReceptViktL.Text})
             End Sub)
     End Sub
 
@@ -51,7 +51,7 @@ Public Class ReceptTests
                 g(4, 2).Value = 25.0
                 g.CurrentCell = g(4, 3)
                 Tangent(g, Keys.Enter)
-                Assert.Equal("125.000", f.ReceptViktTB.Text)
+                Assert.Equal("125.000", f.ReceptViktL.Text)
             End Sub)
     End Sub
 
@@ -60,7 +60,7 @@ Public Class ReceptTests
         Kor(Sub()
                 Dim f = Registret()
                 f.DataGridView1(4, 0).Value = 35.0
-                f.AnmarkningL.Text = "Ny text"
+                f.AnmarkningTB.Text = "Ny text"
                 f.SparaReceptB.PerformClick()
                 Assert.Equal({"P1", "P2"}, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of String))
                 Assert.Equal({35.0, 20.0}, Sql("Recept", "SELECT Vikt FROM recept WHERE Receptnr = 'R1' ORDER BY Ordning").Cast(Of Double))
@@ -69,7 +69,7 @@ Public Class ReceptTests
                 Assert.Equal(1, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R2'").Count)
                 f.RKodTB.Text = "R3"
                 f.ReceptnamnTB.Text = "Ny grund"
-                f.AnmarkningL.Text = "Ny anm"
+                f.AnmarkningTB.Text = "Ny anm"
                 f.SparaReceptB.PerformClick()
                 Assert.Equal(2, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R3'").Count)
                 Assert.Equal({"Ny anm"}, Sql("Recept", "SELECT AnmText FROM anmarkning WHERE Receptnr = 'R3'").Cast(Of String))
@@ -97,7 +97,7 @@ Public Class ReceptTests
                 Assert.Equal(1, Sql("Recept", "SELECT Prodnr FROM recept WHERE Receptnr = 'R2'").Count)
                 Assert.Equal({"R2 - Blå lack - Aktiv"}, f.ReceptkodCB.Items.Cast(Of String))
                 f.Recept100B.PerformClick()
-                Assert.Equal("", f.ReceptViktTB.Text)
+                Assert.Equal("", f.ReceptViktL.Text)
             End Sub)
     End Sub
 

@@ -23,7 +23,7 @@ Public Class RegisterTests
                 Dim o = Formular.OmtappningsOrderF
                 o.Show()
                 o.ReceptkodCB.SelectedItem = "R1"
-                Assert.Equal({"Vit grund", "P9", "Vit grund 1 L"}, {o.ReceptnamnTB.Text, o.SynonymTB.Text, o.Synnamnl.Text})
+                Assert.Equal({"Vit grund", "P9", "Vit grund 1 L"}, {o.ReceptnamnL.Text, o.SynonymTB.Text, o.Synnamnl.Text})
             End Sub)
     End Sub
 

@@ -102,7 +102,7 @@ Public Class SatsTests
                 f.FargkodCB.SelectedItem = "RAL5005 - R2"
                 Assert.Equal("Blå lack", f.ReceptnamnTB.Text)
                 Assert.Equal({"P2", "Sikta"}, {f.DataGridView1(1, 0).Value, f.DataGridView1(3, 0).Value})
-                Assert.Equal("10.000", f.ReceptViktTB.Text)
+                Assert.Equal("10.000", f.ReceptViktL.Text)
                 f.SatsViktTB.Text = "20"
                 Tangent(f.SatsViktTB, Keys.Enter)
                 Skriv(f)
