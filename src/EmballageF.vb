@@ -46,12 +46,12 @@ Public Class EmballageF
         AvslutaK.Select()
     End Sub
     Function CreateDataSet() As DataSet
-        Dim sqlStr As String = "DSN=" + odbcsourcer + "; Database=" + receptdatabas + ";Uid=v2000;Pwd=" + odbclosen
+        Dim strConnection As String = "DSN=" + odbcsourcer + "; Database=" + receptdatabas + ";Uid=v2000;Pwd=" + odbclosen
         Dim sSQL As String = ""
         sSQL = "SELECT * FROM produktemb "
         sSQL += " where receptnr = ? "
         sSQL += " order by receptnr"
-        objConn.ConnectionString = sqlStr
+        objConn.ConnectionString = strConnection
 
         With objCmd
             .Connection = objConn

@@ -448,7 +448,7 @@ Public Class OmtappningsOrderF
     ''' Restores the recipe number in the combo, so the text shows the loaded recipe when focus
     ''' reaches the packaging list.
     ''' </summary>
-    Private Sub EmballageCB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles FrEmballageCB.GotFocus
+    Private Sub FrEmballageCB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles FrEmballageCB.GotFocus
         ReceptkodCB.EndUpdate()
         ReceptkodCB.Text = Rreceptnr
     End Sub

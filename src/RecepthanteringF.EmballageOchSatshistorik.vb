@@ -343,7 +343,7 @@ Partial Public Class RecepthanteringF
 
     End Sub
 
-    Private Sub AnmarkingLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnmarkningLL.Click
+    Private Sub AnmarkningLL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AnmarkningLL.Click
 
     End Sub
 

@@ -7,11 +7,11 @@ Partial Public Class RecepthanteringF
     Inherits System.Windows.Forms.Form
 
     Private Sub RecepthanteringF_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim xx = Screen.PrimaryScreen.WorkingArea()
+        Dim area = Screen.PrimaryScreen.WorkingArea()
         ' VB converts the Double result to Integer. For example, a working area 1040 high and a
         ' form 600 high give Top = 520 - 300 = 220.
-        Me.Top = xx.Height / 2 - Me.Height / 2
-        Me.Left = xx.Width / 2 - Me.Width / 2
+        Me.Top = area.Height / 2 - Me.Height / 2
+        Me.Left = area.Width / 2 - Me.Width / 2
         Ver.Text = "Version: " & vernr
         Huvud.Text = Prognamn & " - Recepthantering"
         datum.Text = today
