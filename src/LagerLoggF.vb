@@ -256,9 +256,9 @@ Public Class LagerLoggF
 
             If llantal < 0 Then
 
-                e.Graphics.DrawString(rightpad(Format((llantal), "###,##0")), SmallFontR, BlackFont, 520, printHeight)
+                e.Graphics.DrawString(rightpad(Format(llantal, "###,##0")), SmallFontR, BlackFont, 520, printHeight)
             Else
-                e.Graphics.DrawString(rightpad(Format((llantal), "###,##0")), SmallFontR, BlackFont, 520, printHeight)
+                e.Graphics.DrawString(rightpad(Format(llantal, "###,##0")), SmallFontR, BlackFont, 520, printHeight)
 
             End If
 
@@ -284,7 +284,7 @@ Public Class LagerLoggF
         printHeight = printHeight + 25
         e.Graphics.DrawString("Summa", MDlib.SmallFontB, MDlib.BlackFont, 280, printHeight)
         ' SummaL holds a number, since Load and every refresh run summering.
-        e.Graphics.DrawString(rightpad(Format((CType(SummaL.Text, Double)), "###,##0.00")), MDlib.SmallFontB, MDlib.BlackFont, 520, printHeight)
+        e.Graphics.DrawString(rightpad(Format(CType(SummaL.Text, Double), "###,##0.00")), MDlib.SmallFontB, MDlib.BlackFont, 520, printHeight)
         e.HasMorePages = False
         i = 0
         engang = 0

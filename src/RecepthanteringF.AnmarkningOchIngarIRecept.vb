@@ -165,7 +165,7 @@ Partial Public Class RecepthanteringF
         objCmd = New OdbcCommand(sqlstring, objConn)
         objCmd.Transaction = tr
         objCmd.Parameters.AddWithValue("receptnr", Convert.ToString(rnr))
-        objCmd.Parameters.AddWithValue("AnmText", Convert.ToString(MDlib.kommatillpunkt(MDlib.nullhantering(AnmarkningTB.Text, "S"))))
+        objCmd.Parameters.AddWithValue("AnmText", MDlib.kommatillpunkt(MDlib.nullhantering(AnmarkningTB.Text, "S")))
 
         ' Execute the SQL statement.
         Try

@@ -308,7 +308,7 @@ Partial Public Class RecepthanteringF
 
         Dim newvikt As Double
         newvikt = 0
-        newvikt = CDbl(satsatningbefintlig) / CDbl(currentviktbefint)
+        newvikt = satsatningbefintlig / currentviktbefint
         On Error Resume Next
         For i As Integer = 0 To rr
             currentvikt = DataGridView1.Rows(i).Cells(4).Value * newvikt

@@ -79,9 +79,9 @@ Partial Public Class RecepthanteringF
 
         e.Graphics.DrawString("Satsvikt: ", OrdFontB, BlackFont, 42, 788)
         If utsktyp = "Recept" Then
-            e.Graphics.DrawString(rightpad((ReceptViktL.Text)), SmallFontB, BlackFont, 160, 788)
+            e.Graphics.DrawString(rightpad(ReceptViktL.Text), SmallFontB, BlackFont, 160, 788)
         Else
-            e.Graphics.DrawString(rightpad((SatsviktLL.Text)), SmallFontB, BlackFont, 160, 788)
+            e.Graphics.DrawString(rightpad(SatsviktLL.Text), SmallFontB, BlackFont, 160, 788)
         End If
 
         e.Graphics.DrawString("Övrigt: ", OrdFontB, BlackFont, 252, 788)
