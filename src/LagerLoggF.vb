@@ -202,9 +202,7 @@ Public Class LagerLoggF
         ' i keeps the next row to print between PrintPage calls of the same job. It is reset to 0
         ' after the last page so the next print starts from the top.
         Static i As Integer = 0
-        Dim f As New Font("Arial", 12, FontStyle.Regular)
         Dim printHeight As Integer = e.MarginBounds.Top
-        Dim sformat As New StringFormat
         Dim Startx As Integer
         Dim Starty As Integer
         Startx = 40
@@ -247,8 +245,6 @@ Public Class LagerLoggF
             llantal = nullhantering(DataGridView1.Rows(rad).Cells("antal").Value, "T")
             lid = nullhantering(DataGridView1.Rows(rad).Cells("id").Value, "S")
 
-            Dim sida As String
-            sida = rad.ToString
             e.Graphics.DrawString(pprodnr, MDlib.SmallFontR, MDlib.BlackFont, 42, printHeight)
             e.Graphics.DrawString(pprodnamn, MDlib.SmallFontR, MDlib.BlackFont, 156, printHeight)
 

@@ -47,7 +47,6 @@ Public Class OmtappningsOrderF
         Dim cn As Odbc.OdbcConnection
         Dim SQLstring As String
         Dim kod As String
-        Dim namn As String
         Dim connstring As String = "DSN=" & odbcsourcer & "; Database=Recept;Uid=v2000;Pwd=" & odbclosen
         cn = New Odbc.OdbcConnection(connstring)
         cn.Open()
@@ -64,7 +63,6 @@ Public Class OmtappningsOrderF
         Else
             Do While reader.Read()
                 kod = nullhantering(reader("receptnr"), "S")
-                namn = nullhantering(reader("receptnamn"), "S")
                 If Not ReceptkodCB.Items.Contains(kod) Then ReceptkodCB.Items.Add(kod)
             Loop
         End If
@@ -73,10 +71,6 @@ Public Class OmtappningsOrderF
 
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
-        Dim Text As String
-        Dim fatyp As New Font("Arial", 12, FontStyle.Regular)
-        Dim topmar As Integer = e.MarginBounds.Top
-        Dim sf As New StringFormat()
         Dim radavst As Integer
         radavst = 8
 
@@ -379,8 +373,6 @@ Public Class OmtappningsOrderF
     ''' </summary>
     Private Sub ReceptkodCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceptkodCB.SelectedIndexChanged
         nolla()
-        Dim recept As String
-        recept = ReceptkodCB.SelectedItem
         Rreceptnr = ReceptkodCB.Text
         getrecept(Rreceptnr)
         ReceptnamnL.Text = Rreceptnamn
@@ -401,7 +393,6 @@ Public Class OmtappningsOrderF
     ''' 2, and no rows gives rr = -1. The return value is always "Yes".
     ''' </summary>
     Function getrecept(ByVal receptnr As String)
-        Dim recept(10) As Double
         Dim returdata
         Dim i As Integer
         Dim SQLstring As String

@@ -206,16 +206,10 @@ Partial Public Class RecepthanteringF
         Dim objConn As OdbcConnection
         Dim objCmd As OdbcCommand
         Dim objReader As OdbcDataReader
-        Dim Font As New Font("Arial", 12, FontStyle.Regular)
         Dim sidpos As Integer
         sidpos = e.MarginBounds.Top
-        Dim formatering As New StringFormat
 
         Dim konstr As String
-        Dim colpos(10) As Double
-        ' En variant av mängdbestämning, kom ihåg när det är en förpackning
-        Static forpack As Double = 0
-        Static forpccount As Integer = 1
 
         Dim sqlstring As String
 

@@ -108,7 +108,6 @@ Partial Public Class RecepthanteringF
     Public Function getsats(ByVal satsnr As String)
         On Error Resume Next
 
-        Dim vikten(10) As Double
         Dim k As Integer
         Dim sql As String, forlag As String
 
@@ -202,11 +201,6 @@ Partial Public Class RecepthanteringF
     ''' rows that do not fit are not continued.
     ''' </summary>
     Private Sub PrintDocument2_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument2.PrintPage
-        Dim myFont As New Font("Arial", 12, FontStyle.Regular)
-        Dim myRec As RectangleF
-        myRec = e.MarginBounds
-        Dim myTop As Single = myRec.Top
-        Dim mystringformat As New StringFormat()
         Dim i As Integer
         Dim starty As Integer
 
@@ -446,7 +440,6 @@ Partial Public Class RecepthanteringF
     ''' </summary>
     Public Sub hamptasats()
 
-        Dim visa As String
 
 
         Dim sqlstr As String

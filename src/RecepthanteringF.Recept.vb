@@ -3,7 +3,6 @@ Partial Public Class RecepthanteringF
 
     Public Function getrecept(ByVal receptnr As String)
         On Error Resume Next
-        Dim W(10) As Double
         Dim rn As Integer
         Dim connect As String = "DSN=" + odbcsourcer + "; Database=" + receptdatabas + ";Uid=v2000;Pwd=" + odbclosen
         Dim cn As Odbc.OdbcConnection = New Odbc.OdbcConnection(connect)

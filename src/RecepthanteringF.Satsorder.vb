@@ -13,23 +13,7 @@ Partial Public Class RecepthanteringF
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         'utskrift för orderhantering
         On Error Resume Next
-        Dim BreddCol1 As Integer = 0
-        Dim BreddCol2 As Integer = 80
-        Dim BreddCol3 As Integer = 110
-        Dim f1, f3 As New Font("Arial", 12, FontStyle.Regular)
-        Dim pagenumber As Int16
-        pagenumber = 0
-        Dim leftMargin As Int16 = PrintDocument1.DefaultPageSettings.Margins.Left
-        Dim topMargin As Int16 = PrintDocument1.DefaultPageSettings.Margins.Top
-        Dim rightMargin As Int16 = PrintDocument1.DefaultPageSettings.Margins.Right
-        Dim botMargin As Int16 = PrintDocument1.DefaultPageSettings.Margins.Bottom
-        Dim pageWidth As Int16 = CInt(e.PageSettings.PrintableArea.Width)
-        Dim pageHeight As Integer = CInt(e.PageSettings.PrintableArea.Height)
-        Dim centered As New StringFormat()
-        Dim printMargin As Int16 = e.MarginBounds.Top
-        Dim YaxisArray As Integer = 5
         Dim Yaxis As Integer = 5
-        centered.Alignment = StringAlignment.Center
 
         Yaxis = 8
         e.Graphics.DrawString("EXEMPELBOLAGET", LargeFontB, BlackFont, 40, Yaxis)
@@ -402,7 +386,6 @@ End Sub
             Rversion = DataGridView1.Rows(r).Cells(6).Value
             RSIkod = DataGridView1.Rows(r).Cells(6).Value
             Rstatus = DataGridView1.Rows(r).Cells(6).Value
-            Dim borderVak As Integer = rr + 1
 
             kolumnnamn = ""
             kolumnvarden = ""
