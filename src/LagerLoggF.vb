@@ -159,19 +159,8 @@ Public Class LagerLoggF
         End If
     End Sub
     Private Sub Gnamn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gnamn.Click
-        Dim saker As String
-        Dim titel As String
-        Dim knapp As MessageBoxButtons
-        Dim answer As DialogResult
-        saker = "Denna möjlighet till editering borde användas med maximal försiktighet !"
-        titel = "Kontrollera"
-        knapp = MessageBoxButtons.OKCancel
-
-
-        answer = MessageBox.Show(saker, titel, knapp)
-
         ' Saving stays disabled until the user confirms this warning.
-        If answer = DialogResult.OK Then
+        If MessageBox.Show("Denna möjlighet till editering borde användas med maximal försiktighet !", "Kontrollera", MessageBoxButtons.OKCancel) = DialogResult.OK Then
             Spara.Enabled = True
 
         End If
@@ -195,8 +184,6 @@ Public Class LagerLoggF
 
 
     End Sub
-
-    Dim Prodid As String
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' i keeps the next row to print between PrintPage calls of the same job. It is reset to 0
@@ -240,7 +227,7 @@ Public Class LagerLoggF
 
             pprodnr = nullhantering(DataGridView1.Rows(rad).Cells("Prodnr").Value, "S")
 
-            Prodid = MDlib.hamptaprodukt("LikaNr")
+            MDlib.hamptaprodukt("LikaNr")
             ldatum = nullhantering(DataGridView1.Rows(rad).Cells("datum").Value, "S")
             llantal = nullhantering(DataGridView1.Rows(rad).Cells("antal").Value, "T")
             lid = nullhantering(DataGridView1.Rows(rad).Cells("id").Value, "S")

@@ -393,7 +393,6 @@ Public Class OmtappningsOrderF
     ''' 2, and no rows gives rr = -1. The return value is always "Yes".
     ''' </summary>
     Function getrecept(ByVal receptnr As String)
-        Dim returdata
         Dim i As Integer
         Dim SQLstring As String
         Dim cn As Odbc.OdbcConnection
@@ -407,7 +406,7 @@ Public Class OmtappningsOrderF
         cm.Parameters.AddWithValue("receptnr", receptnr)
         Dim reader As OdbcDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
         i = 1
-        returdata = "Yes"
+        getrecept = "Yes"
         Do While reader.Read()
             Rreceptnr = nullhantering(reader("Receptnr"), "S")
             ReceptkodCB.Text = Rreceptnr
@@ -431,7 +430,6 @@ Public Class OmtappningsOrderF
         Loop
         reader.Close()
         rr = i - 2
-        getrecept = returdata
 
 
     End Function
@@ -473,7 +471,6 @@ Public Class OmtappningsOrderF
     ''' Synnamnl. The return value is always " ".
     ''' </summary>
     Function getsynonym(ByVal kod As String)
-        Dim returdata
         Dim SQLstring As String
         Dim cn As Odbc.OdbcConnection
         Dim connstring As String = "DSN=" & odbcsourcer & "; Database=Recept;Uid=v2000;Pwd=" & odbclosen
@@ -481,7 +478,7 @@ Public Class OmtappningsOrderF
         cn.Open()
         SQLstring = "SELECT * FROM synonymreg"
         SQLstring = SQLstring & "  where receptnr = ? "
-        returdata = " "
+        getsynonym = " "
         Dim cm As OdbcCommand = New OdbcCommand(SQLstring, cn)
         cm.Parameters.AddWithValue("receptnr", kod)
         Dim reader As OdbcDataReader = cm.ExecuteReader(CommandBehavior.CloseConnection)
@@ -492,7 +489,6 @@ Public Class OmtappningsOrderF
             cn.Close()
         End If
         reader.Close()
-        getsynonym = returdata
     End Function
 
     Private Sub EmballageCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

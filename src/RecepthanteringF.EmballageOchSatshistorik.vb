@@ -376,12 +376,7 @@ Partial Public Class RecepthanteringF
     ''' runs, because the loop reads the values from the grid.
     ''' </summary>
     Private Sub RaderaSatsB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RaderaSatsB.Click
-        Dim meddelande, rubrik As String
-        meddelande = "Vill du verkligen radera denna sats permanent ?"
-        rubrik = "Kontrollfråga"
-
-        Dim knappar As MessageBoxButtons = MessageBoxButtons.OKCancel
-        If (MessageBox.Show(meddelande, rubrik, knappar) = System.Windows.Forms.DialogResult.OK) Then
+        If (MessageBox.Show("Vill du verkligen radera denna sats permanent ?", "Kontrollfråga", MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK) Then
 
             For x As Integer = 0 To rr
                 Rprodnr = nullhantering(DataGridView1.Rows(x).Cells(1).Value, "S")

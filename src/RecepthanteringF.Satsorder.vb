@@ -314,19 +314,7 @@ End Sub
         If Len(hamtaanmarkning(Rreceptnr)) > 1 Then
             AnmarkningTB.Text = hamtaanmarkning(Rreceptnr)
 
-            Dim message As String
-            Dim caption As String
-            Dim buttons As MessageBoxButtons
-            Dim result As DialogResult
-
-            ' Display a message box with OK and Cancel buttons. 
-            message = hamtaanmarkning(Rreceptnr)
-            caption = "Anmärkning !"
-            buttons = MessageBoxButtons.OKCancel
-            result = MessageBox.Show(message, caption, buttons)
-
-            ' Do something depending on what dialog result is returned. 
-            If result = System.Windows.Forms.DialogResult.OK Then
+            If MessageBox.Show(hamtaanmarkning(Rreceptnr), "Anmärkning !", MessageBoxButtons.OKCancel) = System.Windows.Forms.DialogResult.OK Then
                 Spara.Enabled = True
 
             End If
