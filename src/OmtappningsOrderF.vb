@@ -6,10 +6,6 @@ Imports System.Data.Odbc
 ''' </summary>
 Public Class OmtappningsOrderF
     Dim utsktyp As String
-    Dim forpack(20) As String
-    Dim embvikt(20) As Double
-    Dim embtolerans(20) As Double
-    Dim ll As Integer
 
 
     ''' <summary>

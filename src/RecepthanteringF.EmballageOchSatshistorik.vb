@@ -1,8 +1,6 @@
 Partial Public Class RecepthanteringF
     Inherits System.Windows.Forms.Form
 
-    Dim f As Double
-
     Private Sub Emb1CB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Emb1CB.SelectedIndexChanged
         embalagraknare = 1
 

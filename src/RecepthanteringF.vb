@@ -104,26 +104,12 @@ Partial Public Class RecepthanteringF
     ''' Unlike utsktyp, these start as Nothing. VB's = operator treats Nothing as equal to "", but
     ''' String methods called on them before assignment would throw.
     ''' </summary>
-    Dim ingprodnr, ingreceptnr, hindutsk, engang As String
+    Dim ingreceptnr, hindutsk, engang As String
     Dim newpage As Integer
     Dim pagenr As Integer
     Dim embalagraknare As Integer = 0
-    ''' <summary>
-    ''' The form holds one connection, command, adapter and DataSet for its whole life, so all
-    ''' queries share and reuse them.
-    ''' </summary>
-    Dim objConn As New Data.Odbc.OdbcConnection
-    Dim objCmd As New Data.Odbc.OdbcCommand
-    Dim dtAdapter As New Data.Odbc.OdbcDataAdapter
-    Dim ds As New DataSet
     Dim r As Integer 'Raknare
     Dim c As Integer 'Kolumnraknare
-    ''' <summary>
-    ''' Field initializers run in declaration order, so dtAdapter must stay declared above this
-    ''' line. Otherwise the builder would be created with Nothing and no insert, update or delete
-    ''' commands would be generated for the adapter.
-    ''' </summary>
-    Dim builder As New OdbcCommandBuilder(dtAdapter)
     Dim utsktyp As String = ""
     Dim ll As Integer
     ''' <summary>
@@ -138,7 +124,6 @@ Partial Public Class RecepthanteringF
     ''' </summary>
     Dim embtolerans(20)
     Dim l As Integer
-    Dim l1 As Integer
     Dim utskriftstatus As String
 
     ''' <summary>
