@@ -241,8 +241,7 @@ Public Class ExtraF
         Dim antal As Double, vnr As Integer, Exvikt As Double
         Dim lagertyp As String
         Dim datum As String
-        ' The row's text field. Declared here, so it is not written into the form's caption.
-        Dim text As String
+        Dim radtext As String
         mysqlDB.Open()
         SQLDB.Open()
         MysQLr = "select * FROM satsarktillf"
@@ -274,7 +273,7 @@ Public Class ExtraF
 
             Exvikt = nullhantering(MysqlRec.Item("Exvikt"), "T")
 
-            Text = nullhantering(MysqlRec.Item("text"), "S")
+            radtext = nullhantering(MysqlRec.Item("text"), "S")
             lagertyp = nullhantering(MysqlRec.Item("lagertyp"), "S")
             fargkod = nullhantering(MysqlRec.Item("fargkod"), "S")
 
@@ -323,7 +322,7 @@ Public Class ExtraF
             MyCommand.Parameters.AddWithValue("@prodnr", prodnr)
             MyCommand.Parameters.AddWithValue("@prodnamn", prodnamn)
             MyCommand.Parameters.AddWithValue("@datum", datum)
-            MyCommand.Parameters.AddWithValue("@text", Text)
+            MyCommand.Parameters.AddWithValue("@text", radtext)
             MyCommand.Parameters.AddWithValue("@lagertyp", lagertyp)
             MyCommand.Parameters.AddWithValue("@fargkod", fargkod)
             MyCommand.ExecuteNonQuery()
