@@ -446,18 +446,18 @@ Partial Public Class RecepthanteringF
                   + " FROM satsark"
         sqlstr = sqlstr + " order by datum desc, satsnr desc   "
         Dim sqlcmd As New System.Data.Odbc.OdbcCommand(sqlstr, konsats1)
-        Dim myReader22 As System.Data.Odbc.OdbcDataReader = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
+        Dim reader As System.Data.Odbc.OdbcDataReader = sqlcmd.ExecuteReader(CommandBehavior.CloseConnection)
         Dim datum As String
 
-        If myReader22.HasRows Then
+        If reader.HasRows Then
             ReceptkodCB.Items.Clear()
             ReceptkodCB.Text = "Välj satsnr"
             ReceptkodCB.Refresh()
-            Do While myReader22.Read
+            Do While reader.Read
 
-                satsnr = nullhantering(myReader22("satsnr"), "S")
-                receptnamn = nullhantering(myReader22("receptnamn"), "S")
-                datum = nullhantering(myReader22("datum"), "S")
+                satsnr = nullhantering(reader("satsnr"), "S")
+                receptnamn = nullhantering(reader("receptnamn"), "S")
+                datum = nullhantering(reader("datum"), "S")
                 ReceptkodCB.Items.Add(satsnr & " - " & receptnamn & " - " & datum)
             Loop
         End If
