@@ -55,7 +55,6 @@ Public Class LagerLoggF
         'Här skall gå att ändra sökparametrar
         Dim wConstr As String = "DSN=" & MDlib.odbcsourcer & "; Database=" & MDlib.databasnamn & ";Uid=v2000;Pwd=" & MDlib.odbclosen
         Dim sqlstatement As String = ""
-        Dim wPeriod As String = ""
 
         ' objCmd is reused on every refresh, so old parameters must be cleared first. ODBC binds
         ' parameters by position, not name, so the AddWithValue calls must stay in the same order

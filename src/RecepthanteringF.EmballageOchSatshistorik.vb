@@ -4,9 +4,6 @@ Partial Public Class RecepthanteringF
     Private Sub Emb1CB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Emb1CB.SelectedIndexChanged
         embalagraknare = 1
 
-        Dim tillprodmangd As Double
-        tillprodmangd = nullhantering(ExtraMangdTB.Text, "T")
-
         For k As Integer = 1 To ll
             ' Compares the combo text before the first " -" with each forpack entry. The loop runs
             ' 1 To ll, so forpack, embvikt and embtolerans are used from index 1.
